@@ -1,0 +1,4 @@
+Partial Class frmSinseisyoMaintenance
+    Inherits System.Windows.Forms.Form
+
+End Class
