@@ -202,7 +202,7 @@ Public Class frmMainMenu
                     Dim tmpstr As String
                     ' GetDirectories returns full paths; only the last segment, the folder name,
                     ' is compared and used for the delete.
-                    tmpstr = aryDir(i).ToString.Substring(aryDir(i).ToString.LastIndexOf("\") + 1)
+                    tmpstr = Path.GetFileName(aryDir(i))
                     Select Case i
                         Case 0
                             strYM = tmpstr

@@ -27,7 +27,7 @@ Public Class frmToriatukaiYM
                 For ii As Integer = 0 To dirs.Length - 1
                     ' Folder names are read as era code, two-digit year and two-digit month, e.g.
                     ' "40312" gives era "4", year "03", month "12".
-                    strYM = dirs(ii).ToString.Substring(dirs(ii).ToString.LastIndexOf("\") + 1)
+                    strYM = Path.GetFileName(dirs(ii))
 
                     If IsNumeric(strYM) = False Then
                         '①数値であれば処理する
@@ -237,7 +237,7 @@ Public Class frmToriatukaiYM
                     Exit Sub
                 Else
                     For ii As Integer = 0 To dirs.Length - 1
-                        strYM = dirs(ii).ToString.Substring(dirs(ii).ToString.LastIndexOf("\") + 1)
+                        strYM = Path.GetFileName(dirs(ii))
 
                         If strYM.Substring(0, 1) = Toriatukai Then
                             If strMax < strYM Then
@@ -252,7 +252,7 @@ Public Class frmToriatukaiYM
                     ' previous era code and starts at year "01".
                     If strMax = 0 Then
                         For ii As Integer = 0 To dirs.Length - 1
-                            strYM = dirs(ii).ToString.Substring(dirs(ii).ToString.LastIndexOf("\") + 1)
+                            strYM = Path.GetFileName(dirs(ii))
 
                             If IsNumeric(strYM) Then
                                 If strYM.Substring(0, 1) = Toriatukai - 1 Then

@@ -26,8 +26,8 @@ Public MustInherit Class UiTest
         CST_HTML_DIR = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(UiTest).Assembly.Location), "../../../../HTML")) & "/"
         Environment.SetEnvironmentVariable("HOME", Root)
         strToriG = "5" : strToriYY = "08" : strToriMM = "12" : strToriGYY = "508" : strToriGYM = "50812"
-        strSinseisyoMST = "VALLEDOR_50812_J12345678.csv"
-        strMeisaiFDFile = "J12345678.txt"
+        strSinseisyoMST = "VALLEDOR_50812_J2345678.csv"
+        strMeisaiFDFile = "J2345678.txt"
         aryJksErrMsg.Clear() : arySssErrMsg.Clear() : aryKanErrMsg.Clear()
     End Sub
 
