@@ -415,7 +415,9 @@ Public Class frmJyukyusyaSearch
 
                 Call MessageBox.Show("削除が完了しました。", "削除完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
-                lblKensu.Text = "検索結果： " & cntSelect - 1 & "件 （全" & cntAll - 1 & "件）"
+                cntSelect -= 1
+                cntAll -= 1
+                lblKensu.Text = "検索結果： " & cntSelect & "件 （全" & cntAll & "件）"
             Else
                 Exit Sub
             End If

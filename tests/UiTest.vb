@@ -15,16 +15,17 @@ Public MustInherit Class UiTest
     Protected ReadOnly Messages As New List(Of String)
     Private ReadOnly steps As New Queue(Of Tuple(Of Func(Of Boolean), Action))
     Private armed As Boolean
+    Private since As Date
+    Private failure As Exception
 
     Protected Sub New()
-        For Each d In {"Master", "Data", "Manual", "Desktop"}
+        For Each d In {"Master", "Data", "Manual"}
             Directory.CreateDirectory(Path.Combine(Root, d))
         Next
         CST_MST_DIR = Path.Combine(Root, "Master") & "/"
         CST_DATA_DIR = Path.Combine(Root, "Data") & "/"
         CST_MANUAL_DIR = Path.Combine(Root, "Manual") & "/"
         CST_HTML_DIR = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(UiTest).Assembly.Location), "../../../../HTML")) & "/"
-        Environment.SetEnvironmentVariable("HOME", Root)
         strToriG = "5" : strToriYY = "08" : strToriMM = "12" : strToriGYY = "508" : strToriGYM = "50812"
         strSinseisyoMST = "VALLEDOR_50812_J2345678.csv"
         strMeisaiFDFile = "J2345678.txt"
@@ -72,6 +73,13 @@ Public MustInherit Class UiTest
               End Sub)
     End Sub
 
+    ''' <summary>The folder that ChooseDesktop chooses, made if it is missing.</summary>
+    Protected Shared Function Desktop() As String
+        Dim d = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
+        Directory.CreateDirectory(d)
+        Return d & "/"
+    End Function
+
     ''' <summary>Acts on the form once it is shown and no message box is open over it.</summary>
     Protected Sub OnForm(Of T As Form)(act As Action(Of T))
         Later(Function() Box() Is Nothing AndAlso Shown(GetType(T).Name) IsNot Nothing,
@@ -84,9 +92,11 @@ Public MustInherit Class UiTest
     End Sub
 
     ' Each step gets a timer of its own, armed before the step acts, so that the next step still
-    ' runs while this one waits in a modal loop.
+    ' runs while this one waits in a modal loop. A step that fails or waits in vain ends the
+    ' modal loops, and Wait reports it.
     Private Sub Arm()
         armed = True
+        since = Date.Now
         Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick,
             Sub()
@@ -96,21 +106,35 @@ Public MustInherit Class UiTest
                     t.Stop()
                     Dim s = steps.Dequeue()
                     If steps.Count > 0 Then Arm() Else armed = False
-                    s.Item2.Invoke()
+                    Try
+                        s.Item2.Invoke()
+                    Catch ex As Exception
+                        Fail(ex)
+                    End Try
+                ElseIf Date.Now > since.AddSeconds(15) Then
+                    t.Stop()
+                    Fail(New TimeoutException("a step waited in vain; messages: " & String.Join(" / ", Messages)))
                 End If
             End Sub
         t.Start()
     End Sub
 
-    ''' <summary>Pumps messages until every step has run.</summary>
+    Private Sub Fail(ex As Exception)
+        If failure Is Nothing Then failure = ex
+        steps.Clear() : armed = False
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+            f.DialogResult = DialogResult.Cancel
+        Next
+    End Sub
+
+    ''' <summary>Pumps messages until every step has run, then reports a failed step.</summary>
     Protected Sub Wait()
-        Dim until = Date.Now.AddSeconds(20)
-        Do While steps.Count > 0
-            If Date.Now > until Then Throw New TimeoutException("steps left: " & steps.Count & "; messages: " & String.Join(" / ", Messages))
+        Do While armed
             Application.DoEvents()
             Threading.Thread.Sleep(5)
         Loop
         Application.DoEvents()
+        If failure IsNot Nothing Then Throw New Exception("a step failed", failure)
     End Sub
 
     Protected Shared Function Shown(typeName As String) As Form
@@ -134,6 +158,12 @@ Public MustInherit Class UiTest
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Hide()
             f.Dispose()
+        Next
+        ' The next test gets new default instances of the forms.
+        For Each field In GetType(Global.VelbeRia.My.MyProject.MyForms).GetFields(BindingFlags.Public Or BindingFlags.Instance).Where(Function(x) GetType(Form).IsAssignableFrom(x.FieldType))
+            Dim f = CType(field.GetValue(Forms), Form)
+            If f IsNot Nothing Then f.Dispose()
+            field.SetValue(Forms, Nothing)
         Next
         Application.DoEvents()
         Directory.Delete(Root, True)
