@@ -919,6 +919,162 @@ Partial Public Class frmSinseisyoEntry
 
     End Sub
 
+    Private Sub txtKouhi2HoubetuNo_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouhi2HoubetuNo.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouhi2Nissu_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouhi2Nissu.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouhi2Tensu_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouhi2Tensu.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouhi2Futan_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouhi2Futan.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtSyokuKai_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtSyokuKai.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtSyokuRyoyo_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtSyokuRyoyo.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtSyokuFutan_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtSyokuFutan.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouSyoku1Kai_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouSyoku1Kai.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouSyoku1Ryoyo_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouSyoku1Ryoyo.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouSyoku1Futan_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouSyoku1Futan.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouSyoku2Kai_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouSyoku2Kai.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouSyoku2Ryoyo_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouSyoku2Ryoyo.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
+    Private Sub txtKouSyoku2Futan_KeyPress(
+                           sender As Object, e As KeyPressEventArgs) _
+         Handles txtKouSyoku2Futan.KeyPress
+
+        '0～9と、バックスペース以外の時は、イベントをキャンセルする
+        If (e.KeyChar < "0"c Or e.KeyChar > "9"c) _
+            And e.KeyChar <> vbBack Then
+            e.Handled = True
+        End If
+
+    End Sub
+
 #End Region
 
 End Class
