@@ -238,7 +238,7 @@ Public Class frmMainMenu
             End If
 
             ' Opens the sheet with the program associated with its file type.
-            Process.Start(CST_DATA_DIR & strToriGYM & "\" & strSoukatuFile)
+            ShellOpen(CST_DATA_DIR & strToriGYM & "\" & strSoukatuFile)
 
             MessageBox.Show("終了しました。" & vbCrLf & _
                             """" & strSaveDir & strMeisaiFDFile & """を確認してください。" & vbCrLf & vbCrLf & _
@@ -995,7 +995,7 @@ Public Class frmMainMenu
             objTmpltReader.Dispose()
 
             ' Closing flushes the sheet, which must be complete before the caller opens it with
-            ' Process.Start.
+            ' ShellOpen.
             objTmpltWriter.Close()
             objTmpltWriter.Dispose()
 

@@ -62,7 +62,7 @@ Public Class frmSettingMenu
 
         Try
             ' Starting a folder path opens it in the shell. A missing folder lands in the catch.
-            Process.Start(CST_MANUAL_DIR)
+            ShellOpen(CST_MANUAL_DIR)
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, strfunName, MessageBoxButtons.OK, MessageBoxIcon.Error)

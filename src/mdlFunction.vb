@@ -37,4 +37,20 @@ Module mdlFunction
     End Sub
 
     '------------------------------------------------------------------------------------
+    ''' <summary>
+    ''' Opens a file or folder with the program the shell associates with it. Mono on Linux has no
+    ''' such shell and throws for a document, so there xdg-open opens it; a path that does not
+    ''' exist throws on both.
+    ''' </summary>
+    Public Sub ShellOpen(ByVal strPath As String)
+        If Environment.OSVersion.Platform <> PlatformID.Unix Then
+            Process.Start(strPath)
+        ElseIf System.IO.File.Exists(strPath) Or System.IO.Directory.Exists(strPath) Then
+            Process.Start("xdg-open", """" & System.IO.Path.GetFullPath(strPath) & """")
+        Else
+            Throw New System.IO.FileNotFoundException(strPath)
+        End If
+    End Sub
+
+    '------------------------------------------------------------------------------------
 End Module

@@ -25,7 +25,7 @@ Public MustInherit Class UiTest
         CST_MST_DIR = Path.Combine(Root, "Master") & "/"
         CST_DATA_DIR = Path.Combine(Root, "Data") & "/"
         CST_MANUAL_DIR = Path.Combine(Root, "Manual") & "/"
-        CST_HTML_DIR = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(UiTest).Assembly.Location), "../../../../HTML")) & "/"
+        CST_HTML_DIR = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../HTML")) & "/"
         strToriG = "5" : strToriYY = "08" : strToriMM = "12" : strToriGYY = "508" : strToriGYM = "50812"
         strSinseisyoMST = "VALLEDOR_50812_J2345678.csv"
         strMeisaiFDFile = "J2345678.txt"
