@@ -26,8 +26,40 @@ Public Class frmSettingNengo
             dt = New DataTable
             dt.Columns.Add(New DataColumn("コード", GetType(String)))
             dt.Columns.Add(New DataColumn("年号", GetType(String)))
-            ' Binding first makes the grid create the two columns that the following blocks set up
-            ' by index.
+            '----------------------------------------------------------
+            'テキストファイル読込
+            '----------------------------------------------------------
+            inFile = New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_MST_DIR & strNengoMST, System.Text.Encoding.Default)
+            inFile.TextFieldType = FileIO.FieldType.Delimited
+            inFile.SetDelimiters(",")
+
+            intFieldCnt = 0
+
+            'ヘッダー分読み飛ばし
+            Call inFile.ReadLine()
+
+            ' The header line is skipped before this loop, and the save writes a header back, so
+            ' the file keeps exactly one.
+            While inFile.EndOfData = False
+                aryData = inFile.ReadFields()
+                'DataRowをインスタンス化
+                dr = dt.NewRow
+                '読み込んだデータをDataRowに追加する。
+                dr(0) = aryData(0) 'コード
+                ' A line with fewer than two fields throws here. The catch shows the message, and
+                ' the grid stays empty.
+                dr(1) = aryData(1) '年号
+                '読み込んだDataRowをDataTableに追加
+                dt.Rows.Add(dr)
+            End While
+
+            ' Closing releases the file so the save can open it for writing.
+            inFile.Close()
+            inFile.Dispose()
+
+            ' The table is bound once it holds every row: Mono's grid drops the last row added to
+            ' a table bound while the form loads. Binding makes the grid create the two columns
+            ' that the following blocks set up by index.
             dgvNengoSet.DataSource = dt
 
             '----------------------------------------------------------
@@ -54,37 +86,6 @@ Public Class frmSettingNengo
                 .SortMode = DataGridViewColumnSortMode.NotSortable
                 'メモリ解放
             End With
-
-            '----------------------------------------------------------
-            'テキストファイル読込
-            '----------------------------------------------------------
-            inFile = New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_MST_DIR & strNengoMST, System.Text.Encoding.Default)
-            inFile.TextFieldType = FileIO.FieldType.Delimited
-            inFile.SetDelimiters(",")
-
-            intFieldCnt = 0
-
-            'ヘッダー分読み飛ばし
-            Call inFile.ReadLine()
-
-            ' The header line is skipped before this loop, and the save writes a header back, so
-            ' the file keeps exactly one.
-            While inFile.EndOfData = False
-                aryData = inFile.ReadFields()
-                'DataRowをインスタンス化
-                dr = dt.NewRow
-                '読み込んだデータをDataRowに追加する。
-                dr(0) = aryData(0) 'コード
-                ' A line with fewer than two fields throws here. The catch shows the message, and
-                ' the rows already read stay in the grid.
-                dr(1) = aryData(1) '年号
-                '読み込んだDataRowをDataTableに追加
-                dt.Rows.Add(dr)
-            End While
-
-            ' Closing releases the file so the save can open it for writing.
-            inFile.Close()
-            inFile.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, strfuncName, MessageBoxButtons.OK, MessageBoxIcon.Error)

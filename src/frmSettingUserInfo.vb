@@ -155,7 +155,7 @@ Public Class frmSettingUserInfo
             System.IO.File.Copy(CST_MST_DIR & strUserMST, CST_MST_DIR & strUserMST_BK, True)
 
             Dim oWriter As New System.IO.StreamWriter(CST_MST_DIR & strUserMST, False, System.Text.Encoding.Default)
-            oWriter.WriteLine("ユーザーID,パスワード,医療機関コード,医療機関名")
+            oWriter.WriteLine("ユーザーID,パスワード,医療機関コード,医療機関名,医療機関住所")
             oWriter.WriteLine(Join(arySettingData, ","))
             oWriter.Close()
             oWriter.Dispose()

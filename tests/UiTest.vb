@@ -28,6 +28,7 @@ Public MustInherit Class UiTest
         CST_HTML_DIR = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../HTML")) & "/"
         strToriG = "5" : strToriYY = "08" : strToriMM = "12" : strToriGYY = "508" : strToriGYM = "50812"
         strSinseisyoMST = "VALLEDOR_50812_J2345678.csv"
+        strSinseisyoMST_BK = "VALLEDOR_50812_J2345678_BK.csv"
         strMeisaiFDFile = "J2345678.txt"
         aryJksErrMsg.Clear() : arySssErrMsg.Clear() : aryKanErrMsg.Clear()
     End Sub
@@ -125,6 +126,11 @@ Public MustInherit Class UiTest
         For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
             f.DialogResult = DialogResult.Cancel
         Next
+    End Sub
+
+    ''' <summary>Drops the steps still waiting.</summary>
+    Protected Sub Forget()
+        steps.Clear()
     End Sub
 
     ''' <summary>Pumps messages until every step has run, then reports a failed step.</summary>
