@@ -267,8 +267,9 @@ Public Class frmMainMenu
     End Sub
 
     Private Sub frmMainMenu_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Closing the main menu ends the whole application, including any forms still open.
-        Windows.Forms.Application.Exit()
+        ' Closing the main menu ends the whole application, including any forms still open. A
+        ' close that the exit itself makes does not exit again (Mono would recurse).
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Windows.Forms.Application.Exit()
     End Sub
 
     Private Function Soukatuhyou_Syukei() As Boolean

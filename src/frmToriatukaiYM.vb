@@ -209,8 +209,9 @@ Public Class frmToriatukaiYM
 
     Private Sub frmToriatukaiYM_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing this form ends the application. Moving on uses Hide, which does not raise
-        ' FormClosing.
-        Application.Exit()
+        ' FormClosing. A close that the exit itself makes does not exit again: Mono, unlike
+        ' .NET, would recurse until the stack overflows.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub cmbWareki_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbWareki.TextChanged
