@@ -40,11 +40,11 @@ Public Class SubmissionTests
         Assert.Equal(12, Directory.GetDirectories(CST_DATA_DIR).Length)
 
         Dim sheet = ReadLines(MonthDir & "50812_Soukatu.htm")
-        For Each cell In {"福井市012>1<", "福井市3>1<", "福井市45>0<", "福井市SUM>2<", "敦賀市45>1<", "敦賀市SUM>1<", "合計012>1<", "合計3>1<", "合計45>1<", "合計SUM>3<"}
-            Dim row = Array.IndexOf(sheet, "<tr><th>" & cell.Substring(0, cell.IndexOfAny("0123456789S".ToCharArray())) & "</th>")
-            Dim column = Array.IndexOf({"012", "3", "45", "67", "89", "SUM"}, cell.Substring(cell.IndexOfAny("0123456789S".ToCharArray())).Split(">"c)(0))
-            Assert.Equal("<td align=""right"">" & cell.Split(">"c)(1).TrimEnd("<"c) & "</td>", sheet(row + 1 + column))
-        Next
+        ' The count in the sheet's cell for a municipality (or 合計) and a column of mdlTeigi.
+        Dim count = Function(city As String, column As Integer) sheet(Array.IndexOf(sheet, "<tr><th>" & city & "</th>") + 1 + column).Replace("<td align=""right"">", "").Replace("</td>", "")
+        Assert.Equal({"1", "1", "0", "2"}, {count("福井市", idxCode012), count("福井市", idxCode3), count("福井市", idxCode45), count("福井市", idxCodeAll)})
+        Assert.Equal({"1", "1"}, {count("敦賀市", idxCode45), count("敦賀市", idxCodeAll)})
+        Assert.Equal({"1", "1", "1", "3"}, {count("合計", idxCode012), count("合計", idxCode3), count("合計", idxCode45), count("合計", idxCodeAll)})
         Assert.Contains("<p>医療機関コード：　　1812345678</p>", sheet)
         Assert.Contains("<p>保険医療機関の　　福井市大手1-1</p>", sheet)
         Assert.Contains("<p>名称及び所在地：　福井医院</p>", sheet)
