@@ -352,8 +352,9 @@ Public Class frmJyukyusyaSearch
                         intSyuseiKey = dgvSearchResult(Dcell.ColumnIndex, Dcell.RowIndex).Value.ToString
                         fgSelected = True
 
-                        ' Removes the row from the grid before the file is rewritten.
-                        dgvSearchResult.Rows.RemoveAt(dgvSearchResult.CurrentCell.RowIndex)
+                        ' Removes the row from the grid's bound table, and so from the grid, before the
+                        ' file is rewritten.
+                        CType(dgvSearchResult.CurrentRow.DataBoundItem, DataRowView).Delete()
                         Exit For
                     End If
                 Next

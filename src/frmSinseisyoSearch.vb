@@ -406,8 +406,8 @@ Public Class frmSinseisyoSearch
                         '削除キー作成
                         intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value.ToString())
 
-                        '選択行の削除
-                        dgvSearchResult.Rows.RemoveAt(dgvSearchResult.CurrentCell.RowIndex)
+                        '選択行の削除（グリッドの元のテーブルから）
+                        CType(dgvSearchResult.CurrentRow.DataBoundItem, DataRowView).Delete()
 
                         Exit For
 

@@ -53,7 +53,7 @@ Public Class RecipientTests
     <Fact>
     Public Sub SearchListsExportsAndDeletes()
         WriteRecipients()
-        Dim found, label1, label2 As String
+        Dim found, label1, label2 As String, left1, left2 As String()
         Dim outFile = Desktop() & strJyukyusyaOUT
         File.Delete(outFile)
         Forms.frmMainMenu.Show()
@@ -67,6 +67,8 @@ Public Class RecipientTests
         ChooseDesktop()
         Answer(DialogResult.OK)
         OnForm(Of frmJyukyusyaSearch)(Sub(f)
+                                          f.txtSerchJyukyusyaNo.Text = ""
+                                          f.btnSearch.PerformClick()
                                           f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows(1).Cells(0)
                                           f.btnDelete.PerformClick()
                                       End Sub)
@@ -74,13 +76,15 @@ Public Class RecipientTests
         Answer(DialogResult.OK)
         OnForm(Of frmJyukyusyaSearch)(Sub(f)
                                           label1 = f.lblKensu.Text
-                                          f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows(0).Cells(0)
+                                          left1 = Listed(f.dgvSearchResult, 5)
+                                          f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows(1).Cells(0)
                                           f.btnDelete.PerformClick()
                                       End Sub)
         Answer(DialogResult.Yes)
         Answer(DialogResult.OK)
         OnForm(Of frmJyukyusyaSearch)(Sub(f)
                                           label2 = f.lblKensu.Text
+                                          left2 = Listed(f.dgvSearchResult, 5)
                                           f.btnClose.PerformClick()
                                       End Sub)
         Forms.frmMainMenu.btnJyukyusyaSearch.PerformClick()
@@ -88,9 +92,11 @@ Public Class RecipientTests
 
         Assert.Equal("検索結果： 2件 （全3件）", found)
         Assert.Equal({Header, Rows(0), Rows(1)}, ReadLines(outFile))
-        Assert.Equal("検索結果： 1件 （全2件）", label1)
-        Assert.Equal("検索結果： 0件 （全1件）", label2)
-        Assert.Equal({Header, Rows(2)}, ReadLines(CST_MST_DIR & strJyukyusyaMST))
+        Assert.Equal("検索結果： 2件 （全2件）", label1)
+        Assert.Equal({"01100000001,1", "02500000003,2"}, left1)
+        Assert.Equal("検索結果： 1件 （全1件）", label2)
+        Assert.Equal({"01100000001,1"}, left2)
+        Assert.Equal({Header, Rows(0)}, ReadLines(CST_MST_DIR & strJyukyusyaMST))
         Assert.True(Forms.frmMainMenu.Visible)
         File.Delete(outFile)
     End Sub

@@ -53,6 +53,11 @@ Public MustInherit Class UiTest
         Return System.IO.File.ReadAllLines(file, System.Text.Encoding.Default)
     End Function
 
+    ''' <summary>The rows a search grid shows, each as its first cell and its hidden row number.</summary>
+    Protected Shared Function Listed(grid As DataGridView, rowNo As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "," & CStr(r.Cells(rowNo).Value)).ToArray()
+    End Function
+
     ''' <summary>Answers the next message box with the result, noting its text.</summary>
     Protected Sub Answer(result As DialogResult)
         Later(Function() Box() IsNot Nothing,
