@@ -57,10 +57,19 @@ Public Class frmSettingNengo
             inFile.Close()
             inFile.Dispose()
 
-            ' The table is bound once it holds every row: Mono's grid drops the last row added to
-            ' a table bound while the form loads. Binding makes the grid create the two columns
-            ' that the following blocks set up by index.
-            dgvNengoSet.DataSource = dt
+            ' The grid holds its own two columns and rows, copied from the table: Mono's grid
+            ' cannot begin an edit in the new-entry row of a grid bound to a table. Clearing first
+            ' drops the rows and columns of an earlier load. RefreshEdit puts the first cell's
+            ' value into the edit that Mono began while that row was still empty. The following
+            ' blocks set the columns up by index.
+            dgvNengoSet.Rows.Clear()
+            dgvNengoSet.Columns.Clear()
+            dgvNengoSet.Columns.Add("コード", "コード")
+            dgvNengoSet.Columns.Add("年号", "年号")
+            For Each row As DataRow In dt.Rows
+                dgvNengoSet.Rows.Add(row.ItemArray)
+            Next
+            dgvNengoSet.RefreshEdit()
 
             '----------------------------------------------------------
             'グリット設定
@@ -113,18 +122,18 @@ Public Class frmSettingNengo
                     ' Count - 2 skips the grid's new-entry row at the end. Rows go out in
                     ' displayed order, so sorting the code column reorders the file.
                     For intGridColCnt As Integer = 0 To dgvNengoSet.Columns.Count - 1
-                        ' Cells never filled hold DBNull, whose text is empty. Only a non-empty
+                        ' Cells never filled hold Nothing, whose text is empty. Only a non-empty
                         ' last column ends the line with ",name" and a newline.
                         If intGridColCnt = (dgvNengoSet.Columns.Count - 1) Then
                             'End of Line
-                            If dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value.ToString = "" Then
+                            If Convert.ToString(dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value) = "" Then
                                 '改行追加しない
                             Else
                                 '改行追加
                                 strResult.Append("," & dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value.ToString & vbNewLine)
                             End If
                         Else
-                            If dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value.ToString = "" Then
+                            If Convert.ToString(dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value) = "" Then
                                 '改行追加しない
                             Else
                                 strResult.Append(dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value.ToString)

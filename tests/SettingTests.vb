@@ -93,7 +93,15 @@ Public Class SettingTests
         WriteUser()
         OnForm(Of frmSettingNengo)(Sub(f)
                                        Assert.Equal(5, f.dgvNengoSet.Rows.Count)
-                                       CType(f.dgvNengoSet.DataSource, DataTable).Rows.Add("5", "令和")
+                                       ' 5, Tab, 令和 typed into the new-entry row, as a user types them.
+                                       Dim g = f.dgvNengoSet
+                                       g.CurrentCell = g.Rows(4).Cells(0)
+                                       g.BeginEdit(True)
+                                       g.EditingControl.Text = "5"
+                                       g.CurrentCell = g.Rows(4).Cells(1)
+                                       g.BeginEdit(True)
+                                       g.EditingControl.Text = "令和"
+                                       g.EndEdit()
                                        f.btnSyusei.PerformClick()
                                    End Sub)
         Answer(DialogResult.Yes)
@@ -103,6 +111,15 @@ Public Class SettingTests
 
         Assert.Equal({"コード番号,年号名", "1,明治", "2,大正", "3,昭和", "4,平成", "5,令和"}, ReadLines(CST_MST_DIR & strNengoMST))
         Assert.True(Forms.frmSettingMenu.Visible)
+        ' Opened again, the screen lists the file anew, with the new-entry row last.
+        Dim again As String() = Nothing
+        OnForm(Of frmSettingNengo)(Sub(f)
+                                       again = Listed(f.dgvNengoSet, 1)
+                                       f.btnClose.PerformClick()
+                                   End Sub)
+        Forms.frmSettingMenu.btnNengoSetting.PerformClick()
+        Wait()
+        Assert.Equal({"1,明治", "2,大正", "3,昭和", "4,平成", "5,令和", ","}, again)
         Forms.frmToriatukaiYM.Show()
         Assert.Equal({"4", "5"}, Forms.frmToriatukaiYM.cmbWareki.Items.Cast(Of String))
     End Sub
