@@ -353,7 +353,9 @@ Public Class frmJyukyusyaSearch
                         fgSelected = True
 
                         ' Removes the row from the grid's bound table, and so from the grid, before the
-                        ' file is rewritten.
+                        ' file is rewritten. Its export line goes too: aryOutCSV is in table order, which
+                        ' sorting the grid does not change.
+                        aryOutCSV.RemoveAt(dt.Rows.IndexOf(CType(dgvSearchResult.CurrentRow.DataBoundItem, DataRowView).Row))
                         CType(dgvSearchResult.CurrentRow.DataBoundItem, DataRowView).Delete()
                         Exit For
                     End If

@@ -406,7 +406,8 @@ Public Class frmSinseisyoSearch
                         '削除キー作成
                         intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value.ToString())
 
-                        '選択行の削除（グリッドの元のテーブルから）
+                        '選択行の削除（グリッドの元のテーブルから）。CSV出力用配列はテーブル順なので、その行番号で除く
+                        aryOutCSV.RemoveAt(dt.Rows.IndexOf(CType(dgvSearchResult.CurrentRow.DataBoundItem, DataRowView).Row))
                         CType(dgvSearchResult.CurrentRow.DataBoundItem, DataRowView).Delete()
 
                         Exit For

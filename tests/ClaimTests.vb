@@ -74,7 +74,7 @@ Public Class ClaimTests
     <Fact>
     Public Sub SearchListsExportsAndDeletes()
         WriteLines(ClaimFile, {"header"}.Concat(Claims).ToArray())
-        Dim found, label As String, left As String()
+        Dim found, label As String, exported, left As String()
         Dim outFile = Desktop() & strSinseisyoOUT
         File.Delete(outFile)
         Forms.frmMainMenu.Show()
@@ -88,6 +88,7 @@ Public Class ClaimTests
         ChooseDesktop()
         Answer(DialogResult.OK)
         OnForm(Of frmSinseisyoSearch)(Sub(f)
+                                          exported = ReadLines(outFile)
                                           f.txtSerchJyukyusyaNo.Text = ""
                                           f.btnSearch.PerformClick()
                                           f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows(1).Cells(0)
@@ -98,18 +99,23 @@ Public Class ClaimTests
         OnForm(Of frmSinseisyoSearch)(Sub(f)
                                           label = f.lblKensu.Text
                                           left = Listed(f.dgvSearchResult, 6)
-                                          f.btnClose.PerformClick()
+                                          f.btnOutCSV.PerformClick()
                                       End Sub)
+        Answer(DialogResult.Yes)
+        ChooseDesktop()
+        Answer(DialogResult.Yes)
+        Answer(DialogResult.OK)
+        OnForm(Of frmSinseisyoSearch)(Sub(f) f.btnClose.PerformClick())
         Forms.frmMainMenu.btnSinseisyoSearch.PerformClick()
         Wait()
 
         Assert.Equal("検索結果： 2件 （全3件）", found)
-        Dim exported = ReadLines(outFile)
         Assert.StartsWith("受給資格者番号,", exported(0))
         Assert.Equal({Claims(0), Claims(1)}, exported.Skip(1))
         Assert.Equal("検索結果： 2件 （全2件）", label)
         Assert.Equal({"01100000001,1", "02500000003,2"}, left)
         Assert.Equal({"header", Claims(0), Claims(2)}, ReadLines(ClaimFile))
+        Assert.Equal({exported(0), Claims(0), Claims(2)}, ReadLines(outFile))
         Assert.True(Forms.frmMainMenu.Visible)
         File.Delete(outFile)
     End Sub

@@ -53,7 +53,7 @@ Public Class RecipientTests
     <Fact>
     Public Sub SearchListsExportsAndDeletes()
         WriteRecipients()
-        Dim found, label1, label2 As String, left1, left2 As String()
+        Dim found, label1, label2 As String, exported, left1, left2 As String()
         Dim outFile = Desktop() & strJyukyusyaOUT
         File.Delete(outFile)
         Forms.frmMainMenu.Show()
@@ -67,6 +67,7 @@ Public Class RecipientTests
         ChooseDesktop()
         Answer(DialogResult.OK)
         OnForm(Of frmJyukyusyaSearch)(Sub(f)
+                                          exported = ReadLines(outFile)
                                           f.txtSerchJyukyusyaNo.Text = ""
                                           f.btnSearch.PerformClick()
                                           f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows(1).Cells(0)
@@ -77,6 +78,8 @@ Public Class RecipientTests
         OnForm(Of frmJyukyusyaSearch)(Sub(f)
                                           label1 = f.lblKensu.Text
                                           left1 = Listed(f.dgvSearchResult, 5)
+                                          ' Sorted by number, the grid's row 1 is the table's row 0.
+                                          f.dgvSearchResult.Sort(f.dgvSearchResult.Columns(0), System.ComponentModel.ListSortDirection.Descending)
                                           f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows(1).Cells(0)
                                           f.btnDelete.PerformClick()
                                       End Sub)
@@ -85,18 +88,24 @@ Public Class RecipientTests
         OnForm(Of frmJyukyusyaSearch)(Sub(f)
                                           label2 = f.lblKensu.Text
                                           left2 = Listed(f.dgvSearchResult, 5)
-                                          f.btnClose.PerformClick()
+                                          f.btnOutCSV.PerformClick()
                                       End Sub)
+        Answer(DialogResult.Yes)
+        ChooseDesktop()
+        Answer(DialogResult.Yes)
+        Answer(DialogResult.OK)
+        OnForm(Of frmJyukyusyaSearch)(Sub(f) f.btnClose.PerformClick())
         Forms.frmMainMenu.btnJyukyusyaSearch.PerformClick()
         Wait()
 
         Assert.Equal("検索結果： 2件 （全3件）", found)
-        Assert.Equal({Header, Rows(0), Rows(1)}, ReadLines(outFile))
+        Assert.Equal({Header, Rows(0), Rows(1)}, exported)
         Assert.Equal("検索結果： 2件 （全2件）", label1)
         Assert.Equal({"01100000001,1", "02500000003,2"}, left1)
         Assert.Equal("検索結果： 1件 （全1件）", label2)
-        Assert.Equal({"01100000001,1"}, left2)
-        Assert.Equal({Header, Rows(0)}, ReadLines(CST_MST_DIR & strJyukyusyaMST))
+        Assert.Equal({"02500000003,1"}, left2)
+        Assert.Equal({Header, Rows(2)}, ReadLines(CST_MST_DIR & strJyukyusyaMST))
+        Assert.Equal({Header, Rows(2)}, ReadLines(outFile))
         Assert.True(Forms.frmMainMenu.Visible)
         File.Delete(outFile)
     End Sub
