@@ -88,20 +88,31 @@ Public Class frmJyukyusyaEntry
             'headerを読み捨てる
             objParser.ReadLine()
 
-            Do Until objParser.EndOfData = True
-                ' Numbers are compared as exact strings with no padding, so "0123" and "123" count
-                ' as different recipients.
-                strWork = objParser.ReadFields()    '読込
+            ' A line the parser cannot read, such as a stored name with an unclosed quote, ends
+            ' the entry with the message and writes nothing; the master is released.
+            Try
+                Do Until objParser.EndOfData = True
+                    ' Numbers are compared as exact strings with no padding, so "0123" and "123" count
+                    ' as different recipients.
+                    strWork = objParser.ReadFields()    '読込
 
-                '受給者番号の既存データチェック
-                If strWork(0) = aryJyukyusya(0) Then
-                    aryJksErrMsg.Add("【受給者番号】" & " 入力された受給者番号はすでに登録されています。")
-                    ' Stops at the first match; one duplicate message is enough to block the
-                    ' entry.
-                    Exit Do
-                End If
+                    '受給者番号の既存データチェック
+                    If strWork(0) = aryJyukyusya(0) Then
+                        aryJksErrMsg.Add("【受給者番号】" & " 入力された受給者番号はすでに登録されています。")
+                        ' Stops at the first match; one duplicate message is enough to block the
+                        ' entry.
+                        Exit Do
+                    End If
 
-            Loop
+                Loop
+            Catch ex As Exception
+                objParser.Close()
+                System.Windows.Forms.MessageBox.Show(ex.Message, _
+                                                     "(btnEntry_Click)", _
+                                                     MessageBoxButtons.OK, _
+                                                     MessageBoxIcon.Error)
+                Exit Sub
+            End Try
 
             objParser.Close()
             objParser.Dispose()

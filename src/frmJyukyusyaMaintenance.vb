@@ -78,20 +78,28 @@ Public Class frmJyukyusyaMaintenance
             ' Jyukyusya_Maintenance.
             objDataReader.ReadLine()            ' 先頭（見出し行）の読み飛ばし
             ' マスタデータ数分処理
-            While objDataReader.EndOfData = False
-                cntData = cntData + 1
-                Dim readData As String() = objDataReader.ReadFields()
+            ' A line the parser cannot read ends the edit with the message and rewrites nothing;
+            ' the master is released.
+            Try
+                While objDataReader.EndOfData = False
+                    cntData = cntData + 1
+                    Dim readData As String() = objDataReader.ReadFields()
 
-                If readData(0) = aryJyukyusya(0) Then      ' マスタデータ内に同一データが存在した場合
-                    ' A match on the row being edited is not a duplicate. A match on any other row
-                    ' stops the scan at the first clash.
-                    If cntData = intSyuseiKey Then         ' 修正レコード番号と現在番号が同じ場合
-                    Else
-                        aryJksErrMsg.Add("【受給者番号】 入力された受給者番号はすでに登録されています。")
-                        Exit While
+                    If readData(0) = aryJyukyusya(0) Then      ' マスタデータ内に同一データが存在した場合
+                        ' A match on the row being edited is not a duplicate. A match on any other row
+                        ' stops the scan at the first clash.
+                        If cntData = intSyuseiKey Then         ' 修正レコード番号と現在番号が同じ場合
+                        Else
+                            aryJksErrMsg.Add("【受給者番号】 入力された受給者番号はすでに登録されています。")
+                            Exit While
+                        End If
                     End If
-                End If
-            End While
+                End While
+            Catch ex As Exception
+                objDataReader.Close()
+                MessageBox.Show(ex.Message, "(btnSyusei_Click)", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End Try
             objDataReader.Close()
             objDataReader.Dispose()
         End If

@@ -178,6 +178,8 @@ Public Class frmJyukyusyaSearch
             inFile.Dispose()
 
         Catch ex As Exception
+            ' The master is released on the way out too.
+            If inFile IsNot Nothing Then inFile.Close()
             MessageBox.Show(ex.Message, msgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -575,8 +577,9 @@ Public Class frmJyukyusyaSearch
             dr(idxRGyoNo) = cntGyo
             dt.Rows.Add(dr)
 
-            ' The export line is the parsed fields joined again with commas.
-            aryOutCSV.Add(Join(aryData, ","))
+            ' The export line is the parsed fields joined again with commas, quoted where a field
+            ' needs it as in the master.
+            aryOutCSV.Add(CsvJoin(aryData))
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, msgTitle, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -593,12 +596,20 @@ Public Class frmJyukyusyaSearch
     Private Function Cell_Select() As Boolean
         Dim msgTitle = "(Cell_Select)"
         Try
+            Dim fgSelected As Boolean = False
             For Each Dcell As DataGridViewCell In dgvSearchResult.SelectedCells
                 If Dcell.ColumnIndex = idxRGyoNo Then
                     intSyuseiKey = dgvSearchResult(Dcell.ColumnIndex, Dcell.RowIndex).Value.ToString
+                    fgSelected = True
                     Exit For
                 End If
             Next
+
+            ' With no row selected, such as after the only listed row was deleted, the key left
+            ' from before would open another record.
+            If fgSelected = False Then
+                Return False
+            End If
 
             inFile = New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_MST_DIR & strJyukyusyaMST, System.Text.Encoding.Default)
             inFile.TextFieldType = FieldType.Delimited

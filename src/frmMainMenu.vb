@@ -37,6 +37,8 @@ Public Class frmMainMenu
 
         Dim oFBD As New FolderBrowserDialog
         Dim strSaveDir As String
+        Dim objReader As Microsoft.VisualBasic.FileIO.TextFieldParser = Nothing
+        Dim objWriter As StreamWriter = Nothing
 
         ' Soukatuhyou_Print writes to this name and the final step opens it, so it must be set
         ' before either runs. It is the template file name prefixed with the handling month and an
@@ -84,7 +86,7 @@ Public Class frmMainMenu
             End If
 
             '申請書ファイル読み込み
-            Dim objReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, System.Text.Encoding.Default)
+            objReader = New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, System.Text.Encoding.Default)
             ' Encoding.Default is the system ANSI code page. The MST, the export and the sheet are
             ' all read and written with it, so the byte widths above hold only where that is code
             ' page 932.
@@ -92,7 +94,7 @@ Public Class frmMainMenu
             objReader.SetDelimiters(",")
 
             'ファイル書き込み
-            Dim objWriter As New StreamWriter(CST_DATA_DIR & strToriGYM & "\" & strMeisaiFDFile, False, System.Text.Encoding.Default)
+            objWriter = New StreamWriter(CST_DATA_DIR & strToriGYM & "\" & strMeisaiFDFile, False, System.Text.Encoding.Default)
 
             Dim aryMeisai() As String
             Dim strHihokensya As String = ""
@@ -184,8 +186,7 @@ Public Class frmMainMenu
             Dim strYM As String
 
             ' Pruning runs before the summary steps, which read the MST from the current month's
-            ' folder and write the sheet there. If that folder is the one removed, the summary
-            ' fails.
+            ' folder and write the sheet there, so that folder is never the one removed.
             aryDir = Directory.GetDirectories(CST_DATA_DIR)
 
             ' This is only a placeholder. The first folder name replaces it, and the loop is
@@ -209,8 +210,9 @@ Public Class frmMainMenu
 
                         Case Else
                             ' The oldest folder is decided by plain string comparison of the
-                            ' names, so this relies on the names sorting in date order.
-                            If tmpstr < strYM Then
+                            ' names, so this relies on the names sorting in date order. The
+                            ' current month's folder gives way to any other and is never taken.
+                            If (tmpstr < strYM Or strYM = strToriGYM) And tmpstr <> strToriGYM Then
                                 strYM = tmpstr
                             End If
                     End Select
@@ -248,7 +250,9 @@ Public Class frmMainMenu
             ' Any failure ends here with the exception text, including a missing column, a failed
             ' copy or a failed delete. A failure inside the row loop leaves the working file in
             ' the month folder truncated. A file already in the chosen folder keeps its earlier
-            ' content, because the copy runs only after the loop.
+            ' content, because the copy runs only after the loop. Both files are released.
+            If objReader IsNot Nothing Then objReader.Close()
+            If objWriter IsNot Nothing Then objWriter.Close()
             MessageBox.Show(ex.Message, strProc, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End Try
@@ -275,6 +279,7 @@ Public Class frmMainMenu
     Private Function Soukatuhyou_Syukei() As Boolean
 
         Dim strProc As String = "(Soukatuhyou_Syukei)"
+        Dim objSkrReader As Microsoft.VisualBasic.FileIO.TextFieldParser = Nothing
 
         Try
 
@@ -290,7 +295,7 @@ Public Class frmMainMenu
                 Next
             Next
 
-            Dim objSkrReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, System.Text.Encoding.Default)
+            objSkrReader = New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, System.Text.Encoding.Default)
             Dim aryMeisai() As String
 
             objSkrReader.TextFieldType = FileIO.FieldType.Delimited
@@ -427,6 +432,9 @@ Public Class frmMainMenu
             MessageBox.Show(ex.Message, strProc, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Soukatuhyou_Syukei = False
             Exit Function
+        Finally
+            ' Also on the early returns above, so the file is never left open.
+            If objSkrReader IsNot Nothing Then objSkrReader.Close()
         End Try
 
         Soukatuhyou_Syukei = True
@@ -489,11 +497,14 @@ Public Class frmMainMenu
     Private Function Soukatuhyou_Print() As Boolean
 
         Dim strProc As String = "(Soukatuhyou_Print)"
+        Dim objUserMst As Microsoft.VisualBasic.FileIO.TextFieldParser = Nothing
+        Dim objTmpltReader As StreamReader = Nothing
+        Dim objTmpltWriter As StreamWriter = Nothing
 
         Try
-            Dim objUserMst As New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_MST_DIR & strUserMST, System.Text.Encoding.Default)
-            Dim objTmpltReader As New StreamReader(CST_HTML_DIR & strSoukatuHyou, System.Text.Encoding.Default)
-            Dim objTmpltWriter As New StreamWriter(CST_DATA_DIR & strToriGYM & "\" & strSoukatuFile, False, System.Text.Encoding.Default)
+            objUserMst = New Microsoft.VisualBasic.FileIO.TextFieldParser(CST_MST_DIR & strUserMST, System.Text.Encoding.Default)
+            objTmpltReader = New StreamReader(CST_HTML_DIR & strSoukatuHyou, System.Text.Encoding.Default)
+            objTmpltWriter = New StreamWriter(CST_DATA_DIR & strToriGYM & "\" & strSoukatuFile, False, System.Text.Encoding.Default)
 
             Dim strBuff As String
 
@@ -1001,6 +1012,9 @@ Public Class frmMainMenu
             objTmpltWriter.Dispose()
 
         Catch ex As Exception
+            If objUserMst IsNot Nothing Then objUserMst.Close()
+            If objTmpltReader IsNot Nothing Then objTmpltReader.Close()
+            If objTmpltWriter IsNot Nothing Then objTmpltWriter.Close()
             MessageBox.Show(ex.Message, strProc, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Soukatuhyou_Print = False
             Exit Function

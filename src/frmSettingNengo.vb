@@ -46,8 +46,8 @@ Public Class frmSettingNengo
                 dr = dt.NewRow
                 '読み込んだデータをDataRowに追加する。
                 dr(0) = aryData(0) 'コード
-                ' A line with fewer than two fields throws here. The catch shows the message, and
-                ' the grid stays empty.
+                ' A line with fewer than two fields throws here. The catch releases the file and
+                ' shows the message, and the grid stays empty.
                 dr(1) = aryData(1) '年号
                 '読み込んだDataRowをDataTableに追加
                 dt.Rows.Add(dr)
@@ -97,6 +97,7 @@ Public Class frmSettingNengo
             End With
 
         Catch ex As Exception
+            If inFile IsNot Nothing Then inFile.Close()
             MessageBox.Show(ex.Message, strfuncName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -122,15 +123,16 @@ Public Class frmSettingNengo
                     ' Count - 2 skips the grid's new-entry row at the end. Rows go out in
                     ' displayed order, so sorting the code column reorders the file.
                     For intGridColCnt As Integer = 0 To dgvNengoSet.Columns.Count - 1
-                        ' Cells never filled hold Nothing, whose text is empty. Only a non-empty
-                        ' last column ends the line with ",name" and a newline.
+                        ' Cells never filled hold Nothing, whose text is empty. A row with either
+                        ' cell filled ends the line with ",name" and a newline, so a code whose
+                        ' name is empty is not run into the next row.
                         If intGridColCnt = (dgvNengoSet.Columns.Count - 1) Then
                             'End of Line
-                            If Convert.ToString(dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value) = "" Then
+                            If Convert.ToString(dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value) = "" And Convert.ToString(dgvNengoSet.Rows(intGridRowCnt).Cells(0).Value) = "" Then
                                 '改行追加しない
                             Else
                                 '改行追加
-                                strResult.Append("," & dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value.ToString & vbNewLine)
+                                strResult.Append("," & Convert.ToString(dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value) & vbNewLine)
                             End If
                         Else
                             If Convert.ToString(dgvNengoSet.Rows(intGridRowCnt).Cells(intGridColCnt).Value) = "" Then

@@ -5,13 +5,14 @@ Public Class frmSettingUserInfo
         Call txtClear()
 
         Const ThisMethod As String = "(frmSettingUserInfo_Load)"
+        Dim UserParser As FileIO.TextFieldParser = Nothing
         Me.KeyPreview = True
 
         txtPass1.PasswordChar = "*"
         txtPass2.PasswordChar = "*"
 
         Try
-            Dim UserParser As New FileIO.TextFieldParser(CST_MST_DIR & strUserMST, System.Text.Encoding.Default)
+            UserParser = New FileIO.TextFieldParser(CST_MST_DIR & strUserMST, System.Text.Encoding.Default)
             UserParser.TextFieldType = FileIO.FieldType.Delimited
             UserParser.SetDelimiters(",")
             '1行目なので読み取って捨てる。
@@ -58,6 +59,7 @@ Public Class frmSettingUserInfo
             UserParser.Dispose()
 
         Catch ex As Exception
+            If UserParser IsNot Nothing Then UserParser.Close()
             MessageBox.Show(ex.Message, ThisMethod, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -156,7 +158,7 @@ Public Class frmSettingUserInfo
 
             Dim oWriter As New System.IO.StreamWriter(CST_MST_DIR & strUserMST, False, System.Text.Encoding.Default)
             oWriter.WriteLine("ユーザーID,パスワード,医療機関コード,医療機関名,医療機関住所")
-            oWriter.WriteLine(Join(arySettingData, ","))
+            oWriter.WriteLine(CsvJoin(arySettingData))
             oWriter.Close()
             oWriter.Dispose()
 

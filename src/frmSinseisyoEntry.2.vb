@@ -435,6 +435,7 @@ Partial Public Class frmSinseisyoEntry
     Handles txtJyukyusyaNo.KeyDown
 
         Const PROGRAM_NAME = "(txtJyukyusyaNo_KeyDown)"
+        Dim Reader As TextFieldParser = Nothing
 
         Try
             If Not System.IO.File.Exists _
@@ -452,7 +453,7 @@ Partial Public Class frmSinseisyoEntry
 
                 ' The whole file is scanned from the top on each lookup. Quoted fields in the
                 ' master are unquoted by the parser.
-                Dim Reader As New TextFieldParser _
+                Reader = New TextFieldParser _
                      (CST_MST_DIR & strJyukyusyaMST, System.Text.Encoding.Default) ' CSVファイル読込
                 Reader.TextFieldType = FieldType.Delimited                              ' 区切り文字形式にする
                 Reader.SetDelimiters(",")                                               ' 区切り文字は ","
@@ -525,6 +526,7 @@ Partial Public Class frmSinseisyoEntry
             End If
 
         Catch ex As Exception
+            If Reader IsNot Nothing Then Reader.Close()             ' 閉じる
             MessageBox.Show(ex.Message,
                         CStr(PROGRAM_NAME),
                         MessageBoxButtons.OK,
@@ -542,6 +544,7 @@ Partial Public Class frmSinseisyoEntry
     Handles txtJyukyusyaNo.Validated
 
         Const PROGRAM_NAME = "(txtJyukyusyaNo_Validate)"
+        Dim Reader As TextFieldParser = Nothing
 
         Try
             If Not System.IO.File.Exists _
@@ -554,7 +557,7 @@ Partial Public Class frmSinseisyoEntry
                 Dim RowParam(3) As Object
 
 
-                Dim Reader As New TextFieldParser _
+                Reader = New TextFieldParser _
                      (CST_MST_DIR & strJyukyusyaMST, System.Text.Encoding.Default) ' CSVファイル読込
                 Reader.TextFieldType = FieldType.Delimited                              ' 区切り文字形式にする
                 Reader.SetDelimiters(",")                                               ' 区切り文字は ","
@@ -618,6 +621,7 @@ Partial Public Class frmSinseisyoEntry
             End If
 
         Catch ex As Exception
+            If Reader IsNot Nothing Then Reader.Close()             ' 閉じる
             MessageBox.Show(ex.Message,
                         CStr(PROGRAM_NAME),
                         MessageBoxButtons.OK,

@@ -32,8 +32,8 @@ Partial Public Class frmSinseisyoEntry
         Do While Not sr.EndOfData
             aryUser = sr.ReadFields()
             ' Each pass consumes two records and keeps only the second one, so the first record of
-            ' every pair is never used, and the code shown here has no check for a missing second
-            ' record.
+            ' every pair is never used. A pass with no second record ends the loop.
+            If sr.EndOfData Then Exit Do
             aryUser = sr.ReadFields()
             ' This takes the third column, so the row must have at least three fields. Later
             ' passes overwrite it, which means the last pair read supplies the code.
@@ -47,6 +47,7 @@ Partial Public Class frmSinseisyoEntry
 
 
         Loop
+        sr.Close()
 
     End Sub
 

@@ -165,6 +165,8 @@ Partial Public Class frmSinseisyoMaintenance
         'テキストファイル読み込み
         '申請書情報テキストファイルがない場合はリターン（処理終了）
         Dim strprocName As String = "(Sinseisyo_Maintenance)"
+        Dim FS1 As FileIO.TextFieldParser = Nothing
+        Dim FS2 As StreamWriter = Nothing
         Try
             Dim i As Object = 0
             ' The file is copied to the work file first, because the StreamWriter below opens the
@@ -173,10 +175,10 @@ Partial Public Class frmSinseisyoMaintenance
 
             ' Both sides use the system ANSI code page, so lines that are not replaced are written
             ' back with the same bytes.
-            Dim FS1 As New FileIO.TextFieldParser(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST_BK, System.Text.Encoding.Default)
+            FS1 = New FileIO.TextFieldParser(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST_BK, System.Text.Encoding.Default)
             FS1.TextFieldType = FieldType.Delimited
             FS1.SetDelimiters(",")
-            Dim FS2 As New StreamWriter(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, False, System.Text.Encoding.Default)
+            FS2 = New StreamWriter(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, False, System.Text.Encoding.Default)
 
             '1行目（ヘッダー部）はそのまま書き込む
             FS2.WriteLine(FS1.ReadLine)
@@ -201,6 +203,8 @@ Partial Public Class frmSinseisyoMaintenance
             FS2.Close()
             FS2.Dispose()
         Catch ex As Exception
+            If FS1 IsNot Nothing Then FS1.Close()
+            If FS2 IsNot Nothing Then FS2.Close()
             MessageBox.Show(ex.Message, strProcName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try

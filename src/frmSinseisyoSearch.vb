@@ -200,7 +200,8 @@ Public Class frmSinseisyoSearch
 
         Catch ex As Exception
             ' A missing field on a line, or an unreadable file, ends the search here with the
-            ' message.
+            ' message, and the file is released.
+            If inFile IsNot Nothing Then inFile.Close()
             MessageBox.Show(ex.Message, cThisProcName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -389,6 +390,7 @@ Public Class frmSinseisyoSearch
         Dim cThispocName                                            'プロシージャ名
         Dim strAryTarget As String
         Dim celSelect As DataGridViewCell
+        Dim flgSelect As Boolean = False                            '選択行ありフラグ
 
         cThispocName = "(btnDelte)"
 
@@ -405,6 +407,7 @@ Public Class frmSinseisyoSearch
 
                         '削除キー作成
                         intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value.ToString())
+                        flgSelect = True
 
                         '選択行の削除（グリッドの元のテーブルから）。CSV出力用配列はテーブル順なので、その行番号で除く
                         aryOutCSV.RemoveAt(dt.Rows.IndexOf(CType(dgvSearchResult.CurrentRow.DataBoundItem, DataRowView).Row))
@@ -414,6 +417,12 @@ Public Class frmSinseisyoSearch
 
                     End If
                 Next
+
+                ' With no row selected, such as after the last listed row was deleted, the key
+                ' left from an earlier delete would remove another record, so nothing is done.
+                If flgSelect = False Then
+                    Exit Sub
+                End If
 
                 'バックアップ用に削除データを書き加える
                 File.Copy(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST_BK, True)
@@ -654,8 +663,9 @@ Public Class frmSinseisyoSearch
             dr(6) = cntGyo
             dt.Rows.Add(dr)
 
-            ' The full parsed line is rejoined with commas for the CSV export.
-            aryOutCSV.Add(Join(aryData, ","))
+            ' The full parsed line is rejoined with commas for the CSV export, quoted where a field
+            ' needs it as in the claim file.
+            aryOutCSV.Add(CsvJoin(aryData))
 
 
         Catch ex As Exception
@@ -678,6 +688,7 @@ Public Class frmSinseisyoSearch
         Const cThisProcName As String = "(Cell_Select)"
         Dim aryTarget() As String                       '申請書ファイル行格納
         Dim celSelect As DataGridViewCell               'DataGridViewCellにキャストして記録用
+        Dim flgSelect As Boolean = False                '選択行ありフラグ
 
         Try
 
@@ -687,9 +698,15 @@ Public Class frmSinseisyoSearch
                     ' The hidden column holds the file line number. It becomes the key for the
                     ' edit screen.
                     intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value.ToString())
+                    flgSelect = True
                     Exit For
                 End If
             Next
+
+            ' With no row selected, the key left from before would open another record.
+            If flgSelect = False Then
+                Return False
+            End If
 
             'データグリッドの結果から入力する行だけをピックアップできるようにする
             inFile = New FileIO.TextFieldParser(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, System.Text.Encoding.Default)
@@ -726,6 +743,7 @@ Public Class frmSinseisyoSearch
             inFile.Dispose()
 
         Catch ex As Exception
+            If inFile IsNot Nothing Then inFile.Close()
             MessageBox.Show(ex.Message, cThisProcName, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return False
         End Try

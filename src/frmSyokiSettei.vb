@@ -36,7 +36,7 @@ Public Class frmSyokiSettei
             If Not File.Exists(CST_MST_DIR & strUserMST) Then
                 Dim myWriter As StreamWriter = New StreamWriter(CST_MST_DIR & strUserMST, False, System.Text.Encoding.Default)
                 myWriter.WriteLine("ユーザーID,パスワード,医療機関コード,医療機関名,医療機関住所")
-                myWriter.WriteLine(Join(aryUser, ","))
+                myWriter.WriteLine(CsvJoin(aryUser))
                 myWriter.Close()
                 myWriter.Dispose()
             End If

@@ -123,6 +123,7 @@ Public Class frmToriatukaiYM
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         Dim ProcName As String = "(btnOK)"
+        Dim parser As TextFieldParser = Nothing
         Try
             Dim dirs() As String = Directory.GetDirectories(CST_DATA_DIR)
             Dim resDialog As DialogResult
@@ -157,7 +158,7 @@ Public Class frmToriatukaiYM
                 End If
 
                 'FDファイル名の生成
-                Dim parser As New TextFieldParser(CST_MST_DIR & strUserMST, System.Text.Encoding.Default)
+                parser = New TextFieldParser(CST_MST_DIR & strUserMST, System.Text.Encoding.Default)
                 Dim maind
 
                 parser.TextFieldType = FieldType.Delimited  '区切り文字形式を指定
@@ -202,6 +203,7 @@ Public Class frmToriatukaiYM
                 End If
             End If
         Catch ex As Exception
+            If parser IsNot Nothing Then parser.Close()
             MessageBox.Show(ex.Message, ProcName, _
                    MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -240,7 +242,9 @@ Public Class frmToriatukaiYM
                     For ii As Integer = 0 To dirs.Length - 1
                         strYM = Path.GetFileName(dirs(ii))
 
-                        If strYM.Substring(0, 1) = Toriatukai Then
+                        ' Only numeric names are months, as in the fallback below: a copy such
+                        ' as "50812 copy" would sort above them.
+                        If IsNumeric(strYM) AndAlso strYM.Substring(0, 1) = Toriatukai Then
                             If strMax < strYM Then
                                 strMax = strYM
                             End If

@@ -170,8 +170,9 @@ Module mdlErrCheck
             '----------------------------------
             If aryData(2).ToString.IndexOf(" ") > 0 Then
                 ' Fires only when the first half-width space is immediately followed by a second
-                ' one. A single half-width space between surname and given name passes.
-                If aryData(2).ToString.Substring(aryData(2).ToString.IndexOf(" ") + 1, 1) = " " Then
+                ' one. A single half-width space between surname and given name passes, as does one
+                ' at the end.
+                If Mid(aryData(2), aryData(2).ToString.IndexOf(" ") + 2, 1) = " " Then
                     aryJksErrMsg.Add("【受給資格者氏名（漢字）】 受給資格者氏名（漢字）の姓と名の間のスペースは全角スペースを入力してください。")
                 End If
             End If
@@ -272,11 +273,13 @@ Module mdlErrCheck
 
         Try
 
-            If aryData(8).ToString.Substring(3, 2) = "01" Or aryData(8).ToString.Substring(3, 2) = "03" Or aryData(8).ToString.Substring(3, 2) = "05" Or aryData(8).ToString.Substring(3, 2) = "07" Or aryData(8).ToString.Substring(3, 2) = "08" Or aryData(8).ToString.Substring(3, 2) = "10" Or aryData(8).ToString.Substring(3, 2) = "12" Then
+            ' Mid gives what there is of the month digits, so a blank or short handling month
+            ' reaches the required check below instead of throwing.
+            If Mid(aryData(8), 4, 2) = "01" Or Mid(aryData(8), 4, 2) = "03" Or Mid(aryData(8), 4, 2) = "05" Or Mid(aryData(8), 4, 2) = "07" Or Mid(aryData(8), 4, 2) = "08" Or Mid(aryData(8), 4, 2) = "10" Or Mid(aryData(8), 4, 2) = "12" Then
                 intDT = 31
-            ElseIf aryData(8).ToString.Substring(3, 2) = "04" Or aryData(8).ToString.Substring(3, 2) = "06" Or aryData(8).ToString.Substring(3, 2) = "09" Or aryData(8).ToString.Substring(3, 2) = "11" Then
+            ElseIf Mid(aryData(8), 4, 2) = "04" Or Mid(aryData(8), 4, 2) = "06" Or Mid(aryData(8), 4, 2) = "09" Or Mid(aryData(8), 4, 2) = "11" Then
                 intDT = 30
-            ElseIf aryData(8).ToString.Substring(3, 2) = "02" Then
+            ElseIf Mid(aryData(8), 4, 2) = "02" Then
                 intDT = 29
             Else
                 ' This message goes to aryKanErrMsg, not to arySssErrMsg.
@@ -544,7 +547,7 @@ Module mdlErrCheck
         '27.第二公費食事療養費
         '28.第二公費食事標準負担額
 
-        Select Case aryData(9).ToString.Substring(3, 2)
+        Select Case Mid(aryData(9), 4, 2)
             Case "01", "03", "05", "07", "08", "10", "12"
                 intDT = 31
             Case "04", "06", "09", "11"
@@ -556,8 +559,8 @@ Module mdlErrCheck
                 aryKanErrMsg.Add("【診療年月】 診療年月を確認して下さい。")
         End Select
 
-        ' The month lookup above runs outside this Try. An exception from a claim month shorter
-        ' than five characters reaches the caller instead of the message box.
+        ' The month lookup above runs outside this Try. Mid gives what there is of the month
+        ' digits, so a claim month shorter than five characters falls to Case Else.
         Try
 
             '診療年月と取扱年月のチェック
@@ -621,8 +624,9 @@ Module mdlErrCheck
                 End If
             End If
             If aryData(21).ToString.Trim(Space(1)) <> "" Then
-                If aryData(21).ToString.Trim("0") <> "" Then
-                    ' First public-expense days may not exceed the actual days.
+                If aryData(21).ToString.Trim("0") <> "" And IsNumeric(aryData(17)) Then
+                    ' First public-expense days may not exceed the actual days, when those are a
+                    ' number.
                     If CInt(aryData(21)) > CInt(aryData(17)) Then
                         aryKanErrMsg.Add("【第一公費　日数】 診療実日数を超えています。")
                     End If
@@ -640,8 +644,9 @@ Module mdlErrCheck
             If (aryData(20).ToString.Trim(Space(1)) = "" Or aryData(20).ToString.Trim("0") = "") And (aryData(18).ToString.Trim(Space(1)) = "" Or aryData(18).ToString.Trim("0") = "") And (aryData(22).ToString.Trim(Space(1)) <> "" And aryData(22).ToString.Trim("0") <> "") And (aryData(23).ToString.Trim(Space(1)) <> "" And aryData(23).ToString.Trim("0") <> "") Then
                 aryKanErrMsg.Add("【第一公費　点数】 第一公費点数を入力する際は、第一公費法別番号を入力してください。")
             End If
-            If aryData(22).ToString.Trim(Space(1)) <> "" And IsNumeric(aryData(22)) Then
-                ' First public-expense points may not exceed the total points.
+            If aryData(22).ToString.Trim(Space(1)) <> "" And IsNumeric(aryData(22)) And IsNumeric(aryData(18)) Then
+                ' First public-expense points may not exceed the total points, when those are a
+                ' number.
                 If CInt(aryData(22)) > CInt(aryData(18)) Then
                     aryKanErrMsg.Add("【第一公費　点数】 第一公費点数が決定点数を超えています。")
                 End If
@@ -668,7 +673,7 @@ Module mdlErrCheck
             If aryData(24).ToString.Trim(Space(1)) <> "" And aryData(24).ToString.Trim(Space(1)) <> "00" And aryData(24).ToString.Trim(Space(1)) <> "0" And IsNumeric(aryData(24)) Then
                 ' Any second public-expense number requires a first one. For the second number,
                 ' "0" and "00" count as not entered.
-                If aryData(20).ToString.Trim(Space(1)) = "" Or aryData(20).ToString.Trim("0") = "" Or aryData(20).ToString.Trim() = " 0" Or aryData(20).ToString.Trim() = "0 " Then
+                If aryData(20).ToString.Trim(Space(1)) = "" Or aryData(20).ToString.Trim("0") = "" Or aryData(20) = " 0" Or aryData(20) = "0 " Then
                     aryKanErrMsg.Add("【第二公費　法別番号】 第一公費の項目が入力されていません。")
                 End If
             End If
@@ -684,8 +689,9 @@ Module mdlErrCheck
             End If
 
             '第二公費日数の(相互)チェック
-            If aryData(25).ToString.Trim(Space(1)) <> "" And aryData(25).ToString.Trim("0") <> "" Then
-                ' Second public-expense days may not exceed the actual days.
+            If aryData(25).ToString.Trim(Space(1)) <> "" And aryData(25).ToString.Trim("0") <> "" And IsNumeric(aryData(17)) Then
+                ' Second public-expense days may not exceed the actual days, when those are a
+                ' number.
                 If CInt(aryData(25)) > CInt(aryData(17)) Then
                     aryKanErrMsg.Add("【第二公費　日数】 診療実日数を超えています。")
                 End If
@@ -693,7 +699,7 @@ Module mdlErrCheck
 
             If aryData(24).ToString.Trim(Space(1)) = "" Or aryData(24).ToString.Trim("0") = "" Then
                 If aryData(25).ToString.Trim(Space(1)) <> "" And aryData(25).ToString.Trim("0") <> "" Then
-                    If aryData(20) = " 0" Or aryData(20) = "0 " Then
+                    If aryData(24) = " 0" Or aryData(24) = "0 " Then
                     Else
                         aryKanErrMsg.Add("【第二公費　日数】 第二公費日数を入力する際は、第二公費法別番号を入力してください。")
                     End If
@@ -712,8 +718,9 @@ Module mdlErrCheck
             If (aryData(24).ToString.Trim(Space(1)) = "" Or aryData(24).ToString.Trim("0") = "") And (aryData(18).ToString.Trim(Space(1)) = "" Or aryData(18).ToString.Trim("0").Trim(".") = "") And (aryData(26).ToString.Trim(Space(1)) <> "" And aryData(26).ToString.Trim("0").Trim(".") <> "") And (aryData(27).ToString.Trim(Space(1)) <> "" And aryData(27).ToString.Trim("0") <> "") Then
                 aryKanErrMsg.Add("【第二公費　点数】 第二公費点数を入力する際は、第二公費法別番号を入力してください。")
             End If
-            If aryData(26).ToString.Trim(Space(1)) <> "" And IsNumeric(aryData(26)) Then
-                ' Second public-expense points may not exceed the total points.
+            If aryData(26).ToString.Trim(Space(1)) <> "" And IsNumeric(aryData(26)) And IsNumeric(aryData(18)) Then
+                ' Second public-expense points may not exceed the total points, when those are a
+                ' number.
                 If CInt(aryData(26)) > CInt(aryData(18)) Then
                     aryKanErrMsg.Add("【第二公費　点数】 第二公費点数が決定点数を超えています。")
                 End If
@@ -822,7 +829,7 @@ Module mdlErrCheck
                 If aryData(31).Trim(Space(1)) = "" Or aryData(31).Trim("0") = "" Then
                     aryKanErrMsg.Add("【第一公費食事　療養費】 第一公費食事回数が入力されていません。")
                 End If
-                If aryData(29).Trim(Space(1)) <> "" Or aryData(29).Trim("0") <> "" Then
+                If aryData(29).Trim(Space(1)) <> "" And aryData(29).Trim("0") <> "" Then
                     ' The first public-expense meal cost may not exceed the meal cost.
                     If CInt(aryData(32)) > CInt(aryData(29)) Then
                         aryKanErrMsg.Add("【第一公費食事　療養費】 食事療養費を超えています。")
@@ -851,7 +858,7 @@ Module mdlErrCheck
             If aryData(34).Trim(Space(1)) = "" OrElse aryData(34).Trim("0") = "" OrElse Not IsNumeric(aryData(34)) Then
             Else
                 ' A second public-expense meal count requires a first public-expense meal count.
-                If aryData(31).ToString.Trim(Space(1)) = "" Or aryData(31).ToString.Trim("0") = "" Or aryData(31).ToString.Trim() = " 0" Or aryData(31).ToString.Trim() = "0 " Then
+                If aryData(31).ToString.Trim(Space(1)) = "" Or aryData(31).ToString.Trim("0") = "" Or aryData(31) = " 0" Or aryData(31) = "0 " Then
                     aryKanErrMsg.Add("【第二公費食事　回数】 第一公費の項目が入力されていません。")
                 End If
                 '医療機関コードチェック
@@ -875,7 +882,7 @@ Module mdlErrCheck
                 If aryData(34).Trim(Space(1)) = "" Or aryData(34).Trim("0") = "" Then
                     aryKanErrMsg.Add("【第二公費食事　療養費】 第二公費食事回数が入力されていません。")
                 End If
-                If aryData(29).Trim(Space(1)) <> "" Or aryData(29).Trim("0") <> "" Then
+                If aryData(29).Trim(Space(1)) <> "" And aryData(29).Trim("0") <> "" Then
                     ' The second public-expense meal cost may not exceed the meal cost.
                     If CInt(aryData(35)) > CInt(aryData(29)) Then
                         aryKanErrMsg.Add("【第二公費食事　療養費】 食事療養費を超えています。")

@@ -14,9 +14,9 @@ Module mdlFunction
     '------------------------------------------------------------------------------------
     Public Sub sexChangeN(ByVal change As String)
         Select Case change
-            Case 1
+            Case "1"
                 strSex = "男"
-            Case 2
+            Case "2"
                 strSex = "女"
             Case Else
                 strSex = ""
@@ -51,6 +51,23 @@ Module mdlFunction
             Throw New System.IO.FileNotFoundException(strPath)
         End If
     End Sub
+
+    '------------------------------------------------------------------------------------
+    ''' <summary>
+    ''' Joins the fields with commas into one CSV line. A field that holds a comma or a double quote
+    ''' is put in double quotes, its own quotes doubled, so that TextFieldParser reads it back as
+    ''' one field. For example {"1", "a,b"} gives 1,"a,b".
+    ''' </summary>
+    Public Function CsvJoin(ByVal aryData As Object) As String
+        Dim aryField(UBound(aryData)) As String
+        For i As Integer = 0 To UBound(aryData)
+            aryField(i) = Convert.ToString(aryData(i))
+            If aryField(i).IndexOfAny(New Char() {","c, """"c}) <> -1 Then
+                aryField(i) = """" & aryField(i).Replace("""", """""") & """"
+            End If
+        Next
+        Return Join(aryField, ",")
+    End Function
 
     '------------------------------------------------------------------------------------
 End Module

@@ -34,6 +34,8 @@ Public Class ClaimTests
     <Fact>
     Public Sub EntryFillsTheRecipientAndAppendsTheClaim()
         WriteUser()
+        ' A second user row: the screen still shows the first one's code.
+        File.AppendAllText(CST_MST_DIR & strUserMST, "user2,pass2,1898765432,敦賀医院,敦賀市中央町1-1" & vbCrLf, System.Text.Encoding.Default)
         WriteLines(CST_MST_DIR & strJyukyusyaMST, "header", Recipient)
         Dim filled As String() = Nothing, locked As Object() = Nothing, errors As String() = Nothing
         Dim letter As New KeyPressEventArgs("a"c), digit As New KeyPressEventArgs("1"c)
@@ -74,7 +76,7 @@ Public Class ClaimTests
     <Fact>
     Public Sub SearchListsExportsAndDeletes()
         WriteLines(ClaimFile, {"header"}.Concat(Claims).ToArray())
-        Dim found, label As String, exported, left As String()
+        Dim found, label As String, exported, left, afterDelete As String()
         Dim outFile = Desktop() & strSinseisyoOUT
         File.Delete(outFile)
         Forms.frmMainMenu.Show()
@@ -105,6 +107,18 @@ Public Class ClaimTests
         ChooseDesktop()
         Answer(DialogResult.Yes)
         Answer(DialogResult.OK)
+        OnForm(Of frmSinseisyoSearch)(Sub(f)
+                                          afterDelete = ReadLines(ClaimFile)
+                                          ' The only row listed is deleted, then 削除 is pressed with no row left.
+                                          f.txtSerchJyukyusyaNo.Text = "01100000001"
+                                          f.btnSearch.PerformClick()
+                                          f.dgvSearchResult.CurrentCell = f.dgvSearchResult.Rows(0).Cells(0)
+                                          f.btnDelete.PerformClick()
+                                      End Sub)
+        Answer(DialogResult.Yes)
+        Answer(DialogResult.OK)
+        OnForm(Of frmSinseisyoSearch)(Sub(f) f.btnDelete.PerformClick())
+        Answer(DialogResult.Yes)
         OnForm(Of frmSinseisyoSearch)(Sub(f) f.btnClose.PerformClick())
         Forms.frmMainMenu.btnSinseisyoSearch.PerformClick()
         Wait()
@@ -114,8 +128,9 @@ Public Class ClaimTests
         Assert.Equal({Claims(0), Claims(1)}, exported.Skip(1))
         Assert.Equal("検索結果： 2件 （全2件）", label)
         Assert.Equal({"01100000001,1", "02500000003,2"}, left)
-        Assert.Equal({"header", Claims(0), Claims(2)}, ReadLines(ClaimFile))
+        Assert.Equal({"header", Claims(0), Claims(2)}, afterDelete)
         Assert.Equal({exported(0), Claims(0), Claims(2)}, ReadLines(outFile))
+        Assert.Equal({"header", Claims(2)}, ReadLines(ClaimFile))
         Assert.True(Forms.frmMainMenu.Visible)
         File.Delete(outFile)
     End Sub
@@ -180,5 +195,16 @@ Public Class ClaimTests
         Assert.Equal({"【食事　回数】 医療機関コードを確認してください。点数区分は1および3でなければいけません。"}, Check("10", "1822345678", "12", "1", "28", "9", "29", "1000", "30", "500"))
         Assert.Equal({"【給付割合】 給付割合は07～09を入力してください。"}, Check("16", "06"))
         Assert.Equal({"【点数】 オールゼロは無効です。"}, Check("18", "0"))
+
+        ' Blank, short or space-only fields that the checks once converted and threw on. A message
+        ' box here would be that error: it is answered so that the test ends, and counted.
+        Answer(DialogResult.OK)
+        Assert.Equal({"【取扱年月】 取扱年月を入力してください。", "【診療年月】 診療年月を確認して下さい。", "【診療年月】 取扱年月を超えるデータは登録できません。"}, Check("8", ""))
+        Assert.Equal({"【診療年月】 5桁で入力してください。", "【診療年月】 診療年月を確認して下さい。"}, Check("9", "508"))
+        Assert.Equal({"【日数】 診療実日数を入力してください。"}, Check("17", "", "20", "12", "21", "2"))
+        Assert.Equal({"【点数】 点数を入力してください。"}, Check("18", "", "20", "12", "22", "100"))
+        Assert.Empty(Check("12", "1", "29", "   ", "31", "1", "32", "500"))
+        Forget()
+        Assert.Empty(Messages)
     End Sub
 End Class

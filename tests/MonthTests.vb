@@ -7,6 +7,8 @@ Public Class MonthTests
         WriteUser()
         Directory.CreateDirectory(CST_DATA_DIR & "50711")
         Directory.CreateDirectory(CST_DATA_DIR & "50812")
+        ' A copy of a month folder, not a month itself: the era lookup passes it by.
+        Directory.CreateDirectory(CST_DATA_DIR & "50812 copy")
         Dim f = Forms.frmToriatukaiYM
         f.Show()
 

@@ -8,6 +8,8 @@ Public Class RecipientTests
         "01100000002,ﾌｸｲ ﾊﾅｺ,福井　花子,2,4020202,00001234,,124",
         "02500000003,ﾂﾙｶﾞ ｼﾞﾛｳ,敦賀　次郎,1,4030303,00005678,,125"}
 
+    Private Const Malformed As String = "01100000002,ﾌｸｲ ﾊﾅｺ,""福井　花子,2,4020202,00001234,,124"
+
     Private Sub WriteRecipients()
         WriteLines(CST_MST_DIR & strJyukyusyaMST, {Header}.Concat(Rows).ToArray())
     End Sub
@@ -39,13 +41,19 @@ Public Class RecipientTests
                                          Fill(f, "01100000001")
                                          f.btnEntry.PerformClick()
                                          errors = f.lstErrMsg.Items.Cast(Of String).ToArray()
-                                         f.btnClose.PerformClick()
+                                         ' A stored kanji name that opens a quote and never closes it.
+                                         File.AppendAllText(CST_MST_DIR & strJyukyusyaMST, Malformed & vbCrLf, System.Text.Encoding.Default)
+                                         Fill(f, "01100000003")
+                                         f.btnEntry.PerformClick()
                                      End Sub)
+        Answer(DialogResult.OK)
+        OnForm(Of frmJyukyusyaEntry)(Sub(f) f.btnClose.PerformClick())
         Forms.frmMainMenu.btnJyukyusyaEntry.PerformClick()
         Wait()
 
-        Assert.Equal({"入力された受給者情報を登録します。", "登録しました。"}, Messages)
-        Assert.Equal({Header, "01100000001,ﾌｸｲ ﾀﾛｳ,福井　太郎,1,4010101,00001234,,123"}, ReadLines(CST_MST_DIR & strJyukyusyaMST))
+        Assert.Equal(3, Messages.Count)
+        Assert.Equal({"入力された受給者情報を登録します。", "登録しました。"}, Messages.Take(2))
+        Assert.Equal({Header, "01100000001,ﾌｸｲ ﾀﾛｳ,福井　太郎,1,4010101,00001234,,123", Malformed}, ReadLines(CST_MST_DIR & strJyukyusyaMST))
         Assert.Equal({"【受給者番号】 入力された受給者番号はすでに登録されています。"}, errors)
         Assert.True(Forms.frmMainMenu.Visible)
     End Sub
@@ -177,5 +185,12 @@ Public Class RecipientTests
         Assert.Equal({"【保険者番号】 保険者番号を入力してください。"}, Check("5", "00000000"))
         Assert.Equal({"【保険者番号】 数値を入力してください。"}, Check("5", "0000123A"))
         Assert.Equal({"【被保険者証 番号】 被保険者証番号を入力してください。"}, Check("7", ""))
+
+        ' A half-width space that ends the name once threw. A message box here would be that
+        ' error: it is answered so that the test ends, and counted.
+        Answer(DialogResult.OK)
+        Assert.Empty(Check("2", "福井 "))
+        Forget()
+        Assert.Empty(Messages)
     End Sub
 End Class

@@ -57,7 +57,7 @@ Public Class SettingTests
         OnForm(Of frmSettingUserInfo)(Sub(f)
                                           f.txtIryoCode.Text = "1898765432"
                                           f.txtIryoName.Text = "敦賀医院"
-                                          f.txtIryoAddress.Text = "敦賀市中央町1-1"
+                                          f.txtIryoAddress.Text = "敦賀市中央町1-1，2階"
                                           f.btnSyusei.PerformClick()
                                       End Sub)
         Answer(DialogResult.Yes)
@@ -66,7 +66,8 @@ Public Class SettingTests
         Wait()
 
         Assert.Equal({"医療コードは10桁で入力してください。", "表示された医療機関情報で修正します。", "修正しました。"}, Messages)
-        Assert.Equal("user1,pass1,1898765432,敦賀医院,敦賀市中央町1-1", ReadLines(CST_MST_DIR & strUserMST)(1))
+        ' The address, narrowed, holds a comma: it is quoted so that it stays one field.
+        Assert.Equal("user1,pass1,1898765432,敦賀医院,""敦賀市中央町1-1,2階""", ReadLines(CST_MST_DIR & strUserMST)(1))
         Assert.Equal("VALLEDOR_50812_J8765432.csv", strSinseisyoMST)
         Assert.Equal("J8765432.txt", strMeisaiFDFile)
         Assert.True(Forms.frmSettingMenu.Visible)
@@ -93,8 +94,12 @@ Public Class SettingTests
         WriteUser()
         OnForm(Of frmSettingNengo)(Sub(f)
                                        Assert.Equal(5, f.dgvNengoSet.Rows.Count)
-                                       ' 5, Tab, 令和 typed into the new-entry row, as a user types them.
+                                       ' 大正's name deleted, then 5, Tab, 令和 typed into the new-entry row, as a
+                                       ' user types them.
                                        Dim g = f.dgvNengoSet
+                                       g.CurrentCell = g.Rows(1).Cells(1)
+                                       g.BeginEdit(True)
+                                       g.EditingControl.Text = ""
                                        g.CurrentCell = g.Rows(4).Cells(0)
                                        g.BeginEdit(True)
                                        g.EditingControl.Text = "5"
@@ -109,7 +114,7 @@ Public Class SettingTests
         SettingMenu().btnNengoSetting.PerformClick()
         Wait()
 
-        Assert.Equal({"コード番号,年号名", "1,明治", "2,大正", "3,昭和", "4,平成", "5,令和"}, ReadLines(CST_MST_DIR & strNengoMST))
+        Assert.Equal({"コード番号,年号名", "1,明治", "2,", "3,昭和", "4,平成", "5,令和"}, ReadLines(CST_MST_DIR & strNengoMST))
         Assert.True(Forms.frmSettingMenu.Visible)
         ' Opened again, the screen lists the file anew, with the new-entry row last.
         Dim again As String() = Nothing
@@ -119,7 +124,7 @@ Public Class SettingTests
                                    End Sub)
         Forms.frmSettingMenu.btnNengoSetting.PerformClick()
         Wait()
-        Assert.Equal({"1,明治", "2,大正", "3,昭和", "4,平成", "5,令和", ","}, again)
+        Assert.Equal({"1,明治", "2,", "3,昭和", "4,平成", "5,令和", ","}, again)
         Forms.frmToriatukaiYM.Show()
         Assert.Equal({"4", "5"}, Forms.frmToriatukaiYM.cmbWareki.Items.Cast(Of String))
     End Sub

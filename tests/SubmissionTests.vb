@@ -11,7 +11,9 @@ Public Class SubmissionTests
                    "01100000001,ﾌｸｲ ﾀﾛｳ,福井　太郎,1,4010101,00001234,,123,50812,50811,1812345678,01,2,1,1,0,07,3,500,1500,,,,,,,,,,,,,,,,,",
                    "01300000002,ﾌｸｲ ﾊﾅｺ,福井　花子,2,4020202,00001234,,124,50812,50811,1812345678,01,2,1,1,0,07,2,300,900,,,,,,,,,,,,,,,,,",
                    "02500000003,ﾂﾙｶﾞ ｼﾞﾛｳ,敦賀　次郎,1,4030303,00005678,,125,50812,50810,1812345678,01,2,1,1,0,08,1,200,400,,,,,,,,,,,,,,,,,")
-        For Each m In {"50712", "50801", "50802", "50803", "50804", "50805", "50806", "50807", "50808", "50809", "50810", "50811"}
+        ' Fourteen month folders: the oldest goes first, then the handling month's own folder is
+        ' the oldest but is kept for the sheet, and the next oldest goes.
+        For Each m In {"50712", "50901", "50902", "50903", "50904", "50905", "50906", "50907", "50908", "50909", "50910", "50911", "50912"}
             Directory.CreateDirectory(CST_DATA_DIR & m)
         Next
         Dim copy = Desktop() & strMeisaiFDFile
@@ -37,6 +39,7 @@ Public Class SubmissionTests
                      records(0))
         Assert.Equal(File.ReadAllBytes(MonthDir & strMeisaiFDFile), File.ReadAllBytes(copy))
         Assert.False(Directory.Exists(CST_DATA_DIR & "50712"))
+        Assert.False(Directory.Exists(CST_DATA_DIR & "50901"))
         Assert.Equal(12, Directory.GetDirectories(CST_DATA_DIR).Length)
 
         Dim sheet = ReadLines(MonthDir & "50812_Soukatu.htm")
