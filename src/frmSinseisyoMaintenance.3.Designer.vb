@@ -1,4 +1,0 @@
-Partial Class frmSinseisyoMaintenance
-    Inherits System.Windows.Forms.Form
-
-End Class
