@@ -201,7 +201,7 @@ Public Class frmJyukyusyaEntry
     ''' Enter moves focus forward and Shift+Enter moves it back, but only from a text box or combo
     ''' box; other controls handle Enter themselves.
     ''' </summary>
-    Private Sub frmLogon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmJyukyusyaEntry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         Dim bIsSendKeys As Boolean
         Dim bIsForward As Boolean
@@ -360,7 +360,7 @@ Public Class frmJyukyusyaEntry
 
     End Sub
 
-    Private Sub cmbDat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbDay.KeyPress
+    Private Sub cmbDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbDay.KeyPress
 
         If ("0"c > e.KeyChar Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True

@@ -4,7 +4,7 @@ Imports System.Text
 Imports System.Globalization.CultureInfo
 
 Public Class frmJyukyusyaMaintenance
-    Private Sub frmJyukyusyaSyusei_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmJyukyusyaMaintenance_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' 初期表示
         If txtClear() = False Then
             Exit Sub
@@ -132,13 +132,13 @@ Public Class frmJyukyusyaMaintenance
         Me.Close()
     End Sub
 
-    Private Sub frmJyukyusyaEntry_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmJyukyusyaMaintenance_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' The search screen is shown again on every close, both after saving and on the close
         ' button.
         My.Forms.frmJyukyusyaSearch.Show()                                                      ' 戻り(検索画面へ)
     End Sub
 
-    Private Sub frmLogon_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmJyukyusyaMaintenance_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
         'Enterキーが押されたか調べる
         If e.KeyCode = Keys.Enter Then
@@ -283,7 +283,7 @@ Public Class frmJyukyusyaMaintenance
     End Sub
 
     ' 数字以外は入力不可
-    Private Sub cmbDat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbDay.KeyPress
+    Private Sub cmbDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbDay.KeyPress
         If (e.KeyChar < "0"c Or "9"c < e.KeyChar) And _
             e.KeyChar <> vbBack Then
             e.Handled = True

@@ -304,7 +304,7 @@ Public Class frmJyukyusyaSearch
         End Try
     End Sub
 
-    Private Sub dgvSerchResult_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellDoubleClick
+    Private Sub dgvSearchResult_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellDoubleClick
         Dim msgTitle As String = "(cellDoubleClick)"
         Try
 
@@ -449,7 +449,7 @@ Public Class frmJyukyusyaSearch
     '　　　：ByVal e As System.EventArgs
     '　戻値：なし
     '---------------------------------------------------------------------------------------
-    Private Sub frmLogon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmJyukyusyaSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         'Enterキーが押されたか調べる
         If e.KeyCode = Keys.Enter Then
 

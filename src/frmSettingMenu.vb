@@ -69,7 +69,7 @@ Public Class frmSettingMenu
         End Try
     End Sub
 
-    Private Sub btnNengoMaintenance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNengoSetting.Click
+    Private Sub btnNengoSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNengoSetting.Click
         frmSettingNengo.ShowDialog()
     End Sub
 

@@ -135,7 +135,7 @@ Public Class frmSettingUserInfo
 
     End Sub
 
-    Private Sub frmLogon_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmSettingUserInfo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Dim SendTab As Boolean
         Dim FwdTab As Boolean
 

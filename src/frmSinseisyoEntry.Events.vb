@@ -214,7 +214,7 @@ Partial Public Class frmSinseisyoEntry
     ''' Enter in a TextBox or ComboBox moves focus like Tab, and Shift+Enter moves backward. On
     ''' other controls, such as buttons, Enter is left alone so it still presses them.
     ''' </summary>
-    Private Sub frmLogon_KeyDown(sender As Object, e As KeyEventArgs) _
+    Private Sub frmSinseisyoEntry_KeyDown(sender As Object, e As KeyEventArgs) _
     Handles Me.KeyDown
 
         Dim btn As Boolean
@@ -425,7 +425,7 @@ Partial Public Class frmSinseisyoEntry
 
 #End Region
 
-#Region " KeyDonw "
+#Region " KeyDown "
 
     ''' <summary>
     ''' This looks the recipient up in the master CSV file when Enter or Tab is pressed. If the
@@ -715,7 +715,7 @@ Partial Public Class frmSinseisyoEntry
 
     End Sub
 
-    Private Sub cmbDat_KeyPress(
+    Private Sub cmbDay_KeyPress(
                            sender As Object, e As KeyPressEventArgs) _
          Handles cmbDay.KeyPress
 

@@ -142,7 +142,7 @@ Partial Public Class frmSinseisyoMaintenance
     ''' Enter moves focus between text and combo boxes in tab order and wraps at the end. The form
     ''' only gets these keys when KeyPreview is on.
     ''' </summary>
-    Private Sub frmLogon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmSinseisyoMaintenance_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             Dim bModify As Boolean = True
             If TypeOf Me.ActiveControl Is TextBox Or TypeOf Me.ActiveControl Is ComboBox Then
@@ -323,7 +323,7 @@ Partial Public Class frmSinseisyoMaintenance
         End If
     End Sub
 
-    Private Sub cmbDat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbDay.KeyPress
+    Private Sub cmbDay_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbDay.KeyPress
         If (e.KeyChar < "0"c Or e.KeyChar > "9"c) And e.KeyChar <> vbBack Then
             e.Handled = True
         End If

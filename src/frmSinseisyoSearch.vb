@@ -74,9 +74,9 @@ Public Class frmSinseisyoSearch
 
     ''' <summary>検索ボタンを押したとき</summary>
     ''' <remarks>検索結果ボタンを押したときの処理を行います。
-    ''' 　dgvSerchResultにCSVを検査した内容を表示します。
+    ''' 　dgvSearchResultにCSVを検査した内容を表示します。
     ''' 　検索条件として受給者番号などが入力された場合は、その条件で申請書ファイルを検索し、
-    ''' 　一致する資格者番号がある場合はdgvSerchResultに表示します。</remarks>
+    ''' 　一致する資格者番号がある場合はdgvSearchResultに表示します。</remarks>
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Const cThisProcName As String = "(btnSearch)"               'プロシージャ名
         Dim jyusyaLen As Integer = 0                                '検索の受給者番号長
@@ -302,7 +302,7 @@ Public Class frmSinseisyoSearch
     End Sub
 
     ''' <summary>選択ボタンを押したとき</summary>
-    ''' <remarks>選択された行にある資格者番号をキー(mdlTieigi.intSyuseiKey)にして「申請書情報編集」が動作します。
+    ''' <remarks>選択された行にある資格者番号をキー(mdlTeigi.intSyuseiKey)にして「申請書情報編集」が動作します。
     '''     </remarks>
     Private Sub btnSelect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click
         Const cThisProcName As String = "(btnSelect)"
@@ -344,9 +344,9 @@ Public Class frmSinseisyoSearch
     End Sub
 
     ''' <summary>セルダブルクリックのとき</summary>
-    ''' <remarks>選択された行にある資格者番号をキー(mdlTieigi.intSyuseiKey)にして「申請書情報編集」が動作します。
+    ''' <remarks>選択された行にある資格者番号をキー(mdlTeigi.intSyuseiKey)にして「申請書情報編集」が動作します。
     ''' 　選択ボタンを押した時と同様の処理を行っています。</remarks>
-    Private Sub dgvSerchResult_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellDoubleClick
+    Private Sub dgvSearchResult_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgvSearchResult.CellDoubleClick
         Const cThisProcName As String = "(cellDoubleClick)"                 'プロシージャ名
 
         Try
@@ -505,7 +505,7 @@ Public Class frmSinseisyoSearch
     ''' <summary>Enterを押したときの挙動</summary>
     ''' <remarks>テキストボックスでEnterを押すと、次のテキストボックスにアクティブを移動します。
     ''' 　最後のテキストボックスでは検索ボタンにフォーカスが移ります。</remarks>
-    Private Sub frmLogon_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmSinseisyoSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Dim blnCursorSw As Boolean
 
         If e.KeyCode = Keys.Enter Then
@@ -632,7 +632,7 @@ Public Class frmSinseisyoSearch
         Return True
     End Function
 
-    ''' <summary>dgvSearchReultにデータをセットする関数</summary>
+    ''' <summary>dgvSearchResultにデータをセットする関数</summary>
     ''' <returns>True False</returns>
     ''' <param name="aryData">配列形式で渡される申請書マスタ一行データ</param>
     ''' <param name="cntGyo">行数</param>

@@ -5,7 +5,7 @@ Imports System.Text
 
 Public Class frmSyokiSettei
 
-    Private Sub frmKihonSettei_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSyokiSettei_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '--キープレビュー（ショートカットキー設定）
         Me.KeyPreview = True
         '--パスワードの代替文字の設定
@@ -58,7 +58,7 @@ Public Class frmSyokiSettei
 
     End Sub
 
-    Private Sub frmLogon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmSyokiSettei_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         '--Enterキーを[Tab]キーに変換する
         If e.KeyCode = Keys.Enter Then
             Dim blnTabKakikomi As Boolean = True

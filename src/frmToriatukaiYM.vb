@@ -318,7 +318,7 @@ Public Class frmToriatukaiYM
         End If
     End Sub
 
-    Private Sub frmLogon_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmToriatukaiYM_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then      'エンター
             Dim tFlag As Boolean = True
             ' Enter moves focus only from a combo box. Shift+Enter moves it backwards. KeyPreview,
