@@ -160,9 +160,7 @@ Public Class frmJyukyusyaEntry
         Me.Cursor = Cursors.Default
 
         'ダイアログで完了通知表示
-        Dim strMsg As String
-        strMsg = "登録しました。"
-        MessageBox.Show(strMsg, _
+        MessageBox.Show("登録しました。", _
                    "完了確認", _
                     MessageBoxButtons.OK, _
                     MessageBoxIcon.Information)
@@ -203,18 +201,18 @@ Public Class frmJyukyusyaEntry
     ''' </summary>
     Private Sub frmJyukyusyaEntry_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
-        Dim bIsSendKeys As Boolean
+        Dim blnKeepEnter As Boolean
         Dim bIsForward As Boolean
 
         If e.KeyCode = Keys.Enter Then
 
-            bIsSendKeys = True
+            blnKeepEnter = True
 
             If TypeOf Me.ActiveControl Is TextBox Or TypeOf Me.ActiveControl Is ComboBox Then
-                bIsSendKeys = False
+                blnKeepEnter = False
             End If
 
-            If Not bIsSendKeys Then
+            If Not blnKeepEnter Then
                 bIsForward = Not (e.Modifiers = Keys.Shift)
                 ' The last argument wraps focus from the last field back to the first.
                 Me.SelectNextControl(Me.ActiveControl, bIsForward, True, True, True)

@@ -143,23 +143,23 @@ Public Class frmJyukyusyaMaintenance
         'Enterキーが押されたか調べる
         If e.KeyCode = Keys.Enter Then
             'コントロール（テキスト、コンボボックス）でない場合、次のコントロールへ（フォーカス）
-            Dim val As Boolean = True
+            Dim blnMove As Boolean = True
 
             ' Enter inside a text box or combo box does not move focus. It moves focus only from
             ' other controls, such as the buttons.
             If TypeOf Me.ActiveControl Is TextBox Or _
                 TypeOf Me.ActiveControl Is ComboBox Then
-                val = False
+                blnMove = False
             End If
 
-            If val = True Then
+            If blnMove = True Then
                 'Shiftキーが押されているか調べる
-                Dim val2 As Boolean
+                Dim blnForward As Boolean
                 ' Focus moves backward only when Shift alone is held. Any other modifier moves it
                 ' forward.
-                val2 = Not (e.Modifiers = Keys.Shift)
+                blnForward = Not (e.Modifiers = Keys.Shift)
                 '前か後のコントロールにフォーカスを移動する
-                Me.SelectNextControl(Me.ActiveControl, val2, True, True, True)
+                Me.SelectNextControl(Me.ActiveControl, blnForward, True, True, True)
             End If
         End If
 
@@ -173,7 +173,7 @@ Public Class frmJyukyusyaMaintenance
         Const cstFuncName As String = "(Jyukyusya_Maintenance)"                                 '本関数名
 
         Dim cntData As Integer = 0
-        Dim hdLine As Object
+        Dim strLine As String
         Try
             ' The master is first copied over any old backup, then read back from that copy while
             ' the master itself is rewritten, so reading and writing never touch the same file. If
@@ -188,7 +188,7 @@ Public Class frmJyukyusyaMaintenance
 
             fp.WriteLine(objDataReader.ReadLine)            '先頭（見出し行）の書込
             Do Until objDataReader.EndOfData = True
-                hdLine = objDataReader.ReadLine
+                strLine = objDataReader.ReadLine
                 cntData = cntData + 1
                 ' cntData counts data rows after the header, starting at 1. It must count the same
                 ' way as the duplicate check in btnSyusei_Click, or a different row would be
@@ -198,7 +198,7 @@ Public Class frmJyukyusyaMaintenance
                     ' commas. Every other line is copied unchanged.
                     fp.WriteLine(Join(aryData, ","))        ' 修正データ書込
                 Else
-                    fp.WriteLine(hdLine)                    ' レコード書込
+                    fp.WriteLine(strLine)                    ' レコード書込
                 End If
             Loop
             objDataReader.Close()

@@ -21,8 +21,6 @@ Public Class frmJyukyusyaSearch
     Private Const idxRHokensyaNo As Integer = 4
     Private Const idxRGyoNo As Integer = 5
 
-    Private Const RaryNo = 4
-
     Private inFile As Microsoft.VisualBasic.FileIO.TextFieldParser
     Private outFile As System.IO.StreamWriter
     Private cntGyo As Integer
@@ -83,8 +81,8 @@ Public Class frmJyukyusyaSearch
 
             aryOutCSV.Clear()
 
-            '対象なしフラグ
-            Dim fgNashi As Boolean = False
+            '対象ありフラグ
+            Dim fgHit As Boolean = False
 
             ' If the master file is missing, the search stops here and the grid is left empty.
             If File.Exists(CST_MST_DIR & strJyukyusyaMST) = False Then
@@ -139,29 +137,29 @@ Public Class frmJyukyusyaSearch
                 If txtSerchJyukyusyaNo.Text = "" And txtSerchNameKana.Text = "" Then
                     Call setGrid(aryData, cntGyo)
                     cntSelect += 1
-                    fgNashi = True
+                    fgHit = True
 
                 ElseIf txtSerchJyukyusyaNo.Text = sJno And txtSerchNameKana.Text = sName Then
                     Call setGrid(aryData, cntGyo)
                     cntSelect += 1
-                    fgNashi = True
+                    fgHit = True
 
                 ElseIf txtSerchJyukyusyaNo.Text = sJno And txtSerchNameKana.Text = "" Then
                     Call setGrid(aryData, cntGyo)
                     cntSelect += 1
-                    fgNashi = True
+                    fgHit = True
 
                 ElseIf txtSerchJyukyusyaNo.Text = "" And txtSerchNameKana.Text = sName Then
                     Call setGrid(aryData, cntGyo)
                     cntSelect += 1
-                    fgNashi = True
+                    fgHit = True
 
                 Else
                 End If
 
             End While
 
-            If fgNashi = False Then
+            If fgHit = False Then
                 Call MessageBox.Show("該当するデータが見つかりませんでした。", "検索結果", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 lblKensu.Text = "検索結果："
             Else
@@ -351,7 +349,7 @@ Public Class frmJyukyusyaSearch
                 ' at its hidden row-number cell.
                 For Each Dcell As DataGridViewCell In dgvSearchResult.SelectedCells
                     If Dcell.ColumnIndex = idxRGyoNo Then
-                        intSyuseiKey = dgvSearchResult(Dcell.ColumnIndex, Dcell.RowIndex).Value.ToString
+                        intSyuseiKey = dgvSearchResult(Dcell.ColumnIndex, Dcell.RowIndex).Value
                         fgSelected = True
 
                         ' Removes the row from the grid's bound table, and so from the grid, before the
@@ -385,7 +383,7 @@ Public Class frmJyukyusyaSearch
                 While Not inFile.EndOfData
                     ' ReadLine rather than ReadFields, so each kept line is written back byte for
                     ' byte with its quoting intact.
-                    Dim aryData As String = inFile.ReadLine()
+                    Dim strLine As String = inFile.ReadLine()
 
                     ' Counted the same way as in the search, so intSyuseiKey names the same line
                     ' here.
@@ -393,7 +391,7 @@ Public Class frmJyukyusyaSearch
                     '<検索条件生成>
                     If intSyuseiKey = cntGyo Then
                     Else
-                        outFile.WriteLine(aryData)
+                        outFile.WriteLine(strLine)
                     End If
                 End While
 
@@ -453,18 +451,18 @@ Public Class frmJyukyusyaSearch
         'Enterキーが押されたか調べる
         If e.KeyCode = Keys.Enter Then
 
-            Dim fgTextCheck As Boolean = True
+            Dim fgKeepEnter As Boolean = True
             ' Enter moves focus only while a TextBox is active. On buttons and the grid it keeps
             ' its normal action.
             If TypeOf Me.ActiveControl Is TextBox Then
-                fgTextCheck = False
+                fgKeepEnter = False
             End If
 
-            If fgTextCheck = False Then
+            If fgKeepEnter = False Then
                 ' Shift+Enter moves backward, like Shift+Tab.
-                Dim fg As Boolean = e.Modifiers <> Keys.Shift
+                Dim fgForward As Boolean = e.Modifiers <> Keys.Shift
                 '次のコントロールへ移動する
-                Me.SelectNextControl(Me.ActiveControl, fg, True, True, True)
+                Me.SelectNextControl(Me.ActiveControl, fgForward, True, True, True)
             End If
 
         End If
@@ -599,7 +597,7 @@ Public Class frmJyukyusyaSearch
             Dim fgSelected As Boolean = False
             For Each Dcell As DataGridViewCell In dgvSearchResult.SelectedCells
                 If Dcell.ColumnIndex = idxRGyoNo Then
-                    intSyuseiKey = dgvSearchResult(Dcell.ColumnIndex, Dcell.RowIndex).Value.ToString
+                    intSyuseiKey = dgvSearchResult(Dcell.ColumnIndex, Dcell.RowIndex).Value
                     fgSelected = True
                     Exit For
                 End If

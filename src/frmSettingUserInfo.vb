@@ -65,8 +65,6 @@ Public Class frmSettingUserInfo
     End Sub
 
     Private Sub btnSyusei_Click(sender As Object, e As EventArgs) Handles btnSyusei.Click
-        Dim strIryoCodeSub
-
         If intSettingFlg = 1 Then
             '1.チェック
             If SettingUser_Komoku_Check1() = False Then
@@ -109,8 +107,7 @@ Public Class frmSettingUserInfo
             Me.Cursor = Cursors.Default
             Exit Sub
         Else
-            strIryoCodeSub = aryUser(2).Substring(3)
-            strMeisaiFDFile = "J" & strIryoCodeSub
+            strMeisaiFDFile = "J" & aryUser(2).Substring(3)
             strSinseisyoMST = "VALLEDOR_" & strToriGYM & "_" & strMeisaiFDFile & ".csv"
             strSinseisyoMST_BK = "VALLEDOR_" & strToriGYM & "_" & strMeisaiFDFile & "_BK.csv"
             strMeisaiFDFile = strMeisaiFDFile & ".txt"
@@ -136,13 +133,13 @@ Public Class frmSettingUserInfo
     End Sub
 
     Private Sub frmSettingUserInfo_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim SendTab As Boolean
+        Dim KeepEnter As Boolean
         Dim FwdTab As Boolean
 
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
-            SendTab = True
-            If TypeOf (Me.ActiveControl) Is System.Windows.Forms.TextBox Then SendTab = False
-            If SendTab = False Then
+            KeepEnter = True
+            If TypeOf (Me.ActiveControl) Is System.Windows.Forms.TextBox Then KeepEnter = False
+            If KeepEnter = False Then
                 FwdTab = If(e.Modifiers = System.Windows.Forms.Keys.Shift, False, True)
                 Me.SelectNextControl(Me.ActiveControl, FwdTab, True, True, True)
             End If

@@ -217,25 +217,25 @@ Partial Public Class frmSinseisyoEntry
     Private Sub frmSinseisyoEntry_KeyDown(sender As Object, e As KeyEventArgs) _
     Handles Me.KeyDown
 
-        Dim btn As Boolean
-        Dim NO_SPACE As Boolean
+        Dim blnKeepEnter As Boolean
+        Dim blnForward As Boolean
 
         If e.KeyCode = Keys.Enter Then
 
-            btn = True
+            blnKeepEnter = True
 
             If TypeOf Me.ActiveControl Is TextBox Or
                 TypeOf Me.ActiveControl Is ComboBox Then
-                btn = False
+                blnKeepEnter = False
             End If
 
-            If btn = False Then
+            If blnKeepEnter = False Then
                 ' This is True unless Shift is the only modifier held, and True means move
                 ' forward.
-                NO_SPACE = Not e.Modifiers = Keys.Shift
+                blnForward = Not e.Modifiers = Keys.Shift
                 ' Only tab-stop controls are visited, nested controls are included, and the search
                 ' wraps from the last control back to the first.
-                Me.SelectNextControl(ActiveControl, NO_SPACE, True, True, True)
+                Me.SelectNextControl(ActiveControl, blnForward, True, True, True)
             End If
 
         End If
@@ -445,10 +445,9 @@ Partial Public Class frmSinseisyoEntry
 
             If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Tab Then      ' Enterキーが押された？
 
-                Dim btn As Boolean = False                                      ' 比較flag
+                Dim flgHit As Boolean = False                                      ' 比較flag
 
                 Dim wk As String = txtJyukyusyaNo.Text                          ' 戻し用保存
-                Dim RowParam(3) As Object
 
 
                 ' The whole file is scanned from the top on each lookup. Quoted fields in the
@@ -490,7 +489,7 @@ Partial Public Class frmSinseisyoEntry
                         txtHihoNo.Text = aryJyukyusya(7)                        ' 番号
 
 
-                        btn = True                                      ' 比較flag 一致
+                        flgHit = True                                      ' 比較flag 一致
 
                         Exit Do
                     End If
@@ -500,7 +499,7 @@ Partial Public Class frmSinseisyoEntry
                 Reader.Dispose()
 
                 ' データがあるか？
-                If btn = True Then
+                If flgHit = True Then
                     ' On a match, focus skips the fields that were just filled and goes to
                     ' cmbKyufu.
                     cmbKyufu.Select()
@@ -528,7 +527,7 @@ Partial Public Class frmSinseisyoEntry
         Catch ex As Exception
             If Reader IsNot Nothing Then Reader.Close()             ' 閉じる
             MessageBox.Show(ex.Message,
-                        CStr(PROGRAM_NAME),
+                        PROGRAM_NAME,
                         MessageBoxButtons.OK,
                         MessageBoxIcon.Error)
         End Try
@@ -551,10 +550,9 @@ Partial Public Class frmSinseisyoEntry
                       (CST_MST_DIR & strJyukyusyaMST) Then
             Else
 
-                Dim btn As Boolean = False                                      ' 比較flag
+                Dim flgHit As Boolean = False                                      ' 比較flag
 
                 Dim wk As String = txtJyukyusyaNo.Text                          ' 戻し用保存
-                Dim RowParam(3) As Object
 
 
                 Reader = New TextFieldParser _
@@ -588,7 +586,7 @@ Partial Public Class frmSinseisyoEntry
                         txtHokensyaNo.Text = aryJyukyusya(5)                 ' 保険者番号
                         txtHihoKigou.Text = aryJyukyusya(6)                     ' 記号
                         txtHihoNo.Text = aryJyukyusya(7)
-                        btn = True                                      ' 比較flag 一致
+                        flgHit = True                                      ' 比較flag 一致
 
                         Exit Do
                     End If
@@ -598,7 +596,7 @@ Partial Public Class frmSinseisyoEntry
                 Reader.Dispose()
 
                 ' データがあるか？
-                If btn = True Then
+                If flgHit = True Then
                     ' This runs after focus has already left, so on a match focus is pulled to
                     ' cmbKyufu even if the user clicked another field.
                     cmbKyufu.Select()
@@ -623,7 +621,7 @@ Partial Public Class frmSinseisyoEntry
         Catch ex As Exception
             If Reader IsNot Nothing Then Reader.Close()             ' 閉じる
             MessageBox.Show(ex.Message,
-                        CStr(PROGRAM_NAME),
+                        PROGRAM_NAME,
                         MessageBoxButtons.OK,
                         MessageBoxIcon.Error)
         End Try

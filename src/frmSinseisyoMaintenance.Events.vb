@@ -144,14 +144,14 @@ Partial Public Class frmSinseisyoMaintenance
     ''' </summary>
     Private Sub frmSinseisyoMaintenance_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Dim bModify As Boolean = True
+            Dim bKeepEnter As Boolean = True
             If TypeOf Me.ActiveControl Is TextBox Or TypeOf Me.ActiveControl Is ComboBox Then
-                bModify = False
+                bKeepEnter = False
             End If
-            If Not bModify Then
+            If Not bKeepEnter Then
                 ' Only Shift alone moves backward. Any other modifier, or none, moves forward.
-                Dim bMove As Boolean = e.Modifiers <> Keys.Shift
-                Me.SelectNextControl(Me.ActiveControl, bMove, True, True, True)
+                Dim bForward As Boolean = e.Modifiers <> Keys.Shift
+                Me.SelectNextControl(Me.ActiveControl, bForward, True, True, True)
             End If
         End If
     End Sub
@@ -164,11 +164,11 @@ Partial Public Class frmSinseisyoMaintenance
     Public Function Sinseisyo_Maintenance(ByVal aryData As Object) As Boolean
         'テキストファイル読み込み
         '申請書情報テキストファイルがない場合はリターン（処理終了）
-        Dim strprocName As String = "(Sinseisyo_Maintenance)"
+        Dim strProcName As String = "(Sinseisyo_Maintenance)"
         Dim FS1 As FileIO.TextFieldParser = Nothing
         Dim FS2 As StreamWriter = Nothing
         Try
-            Dim i As Object = 0
+            Dim i As Integer = 0
             ' The file is copied to the work file first, because the StreamWriter below opens the
             ' master with append off and empties it. Every line is then read back from the copy.
             File.Copy(CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST, CST_DATA_DIR & strToriGYM & "\" & strSinseisyoMST_BK, True)
@@ -186,7 +186,7 @@ Partial Public Class frmSinseisyoMaintenance
             ' ReadLine returns the raw line without splitting it into fields, so quotes and commas
             ' in other lines pass through unchanged.
             Do Until FS1.EndOfData
-                Dim tmp = FS1.ReadLine
+                Dim strLine As String = FS1.ReadLine
                 i = i + 1
                 ' Only the data line whose count equals intSyuseiKey is replaced. If no line
                 ' matches, the master is rewritten with the same contents.
@@ -195,7 +195,7 @@ Partial Public Class frmSinseisyoMaintenance
                     ' column order.
                     FS2.WriteLine(Join(aryData, ","))
                 Else
-                    FS2.WriteLine(CStr(tmp))
+                    FS2.WriteLine(strLine)
                 End If
             Loop
             FS1.Close()
@@ -217,7 +217,7 @@ Partial Public Class frmSinseisyoMaintenance
     ''' Returns False if any step throws.
     ''' </summary>
     Public Function txtClear() As Boolean
-        Dim strprocName As String = "(txtClear)"
+        Dim strProcName As String = "(txtClear)"
         Try
             lstErrMsg.Items.Clear()
             aryJksErrMsg.Clear()

@@ -387,12 +387,10 @@ Public Class frmSinseisyoSearch
     ''' <remarks>選択されているIndex6(mdlTeigi.intSyuseiKey)にある行を削除します。
     ''' 　</remarks>
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
-        Dim cThispocName                                            'プロシージャ名
+        Const cThisProcName As String = "(btnDelte)"                'プロシージャ名
         Dim strAryTarget As String
         Dim celSelect As DataGridViewCell
         Dim flgSelect As Boolean = False                            '選択行ありフラグ
-
-        cThispocName = "(btnDelte)"
 
         Try
 
@@ -406,7 +404,7 @@ Public Class frmSinseisyoSearch
                     If celSelect.ColumnIndex = 6 Then
 
                         '削除キー作成
-                        intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value.ToString())
+                        intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value)
                         flgSelect = True
 
                         '選択行の削除（グリッドの元のテーブルから）。CSV出力用配列はテーブル順なので、その行番号で除く
@@ -487,7 +485,7 @@ Public Class frmSinseisyoSearch
 
 
         Catch ex As Exception
-            MessageBox.Show(ex.Message, cThispocName, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(ex.Message, cThisProcName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -506,19 +504,19 @@ Public Class frmSinseisyoSearch
     ''' <remarks>テキストボックスでEnterを押すと、次のテキストボックスにアクティブを移動します。
     ''' 　最後のテキストボックスでは検索ボタンにフォーカスが移ります。</remarks>
     Private Sub frmSinseisyoSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        Dim blnCursorSw As Boolean
+        Dim blnKeepEnter As Boolean
 
         If e.KeyCode = Keys.Enter Then
 
-            blnCursorSw = True
+            blnKeepEnter = True
 
             ' Only text boxes and combo boxes advance on Enter. On a button, Enter keeps its
             ' normal action. Shift+Enter moves backward.
             If TypeOf Me.ActiveControl Is TextBox Or TypeOf Me.ActiveControl Is ComboBox Then
-                blnCursorSw = False
+                blnKeepEnter = False
             End If
 
-            If blnCursorSw = False Then
+            If blnKeepEnter = False Then
                 Call Me.SelectNextControl(Me.ActiveControl, _
                                           Not (e.Modifiers = Keys.Shift),
                                           True, True, True)
@@ -697,7 +695,7 @@ Public Class frmSinseisyoSearch
                 If celSelect.ColumnIndex = 6 Then
                     ' The hidden column holds the file line number. It becomes the key for the
                     ' edit screen.
-                    intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value.ToString())
+                    intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value)
                     flgSelect = True
                     Exit For
                 End If

@@ -61,13 +61,13 @@ Public Class frmSyokiSettei
     Private Sub frmSyokiSettei_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         '--Enterキーを[Tab]キーに変換する
         If e.KeyCode = Keys.Enter Then
-            Dim blnTabKakikomi As Boolean = True
+            Dim blnKeepEnter As Boolean = True
             If TypeOf Me.ActiveControl Is TextBox Then
-                blnTabKakikomi = False
+                blnKeepEnter = False
             End If
-            If blnTabKakikomi = False Then
-                Dim blnShift As Boolean = (e.Modifiers <> Keys.Shift)
-                Me.SelectNextControl(Me.ActiveControl, blnShift, True, True, True)
+            If blnKeepEnter = False Then
+                Dim blnForward As Boolean = (e.Modifiers <> Keys.Shift)
+                Me.SelectNextControl(Me.ActiveControl, blnForward, True, True, True)
             End If
         End If
     End Sub

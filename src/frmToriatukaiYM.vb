@@ -159,7 +159,7 @@ Public Class frmToriatukaiYM
 
                 'FDファイル名の生成
                 parser = New TextFieldParser(CST_MST_DIR & strUserMST, System.Text.Encoding.Default)
-                Dim maind
+                Dim strIryoCodeSub As String
 
                 parser.TextFieldType = FieldType.Delimited  '区切り文字形式を指定
                 parser.SetDelimiters(",")                   '区切り文字を","とする
@@ -168,11 +168,11 @@ Public Class frmToriatukaiYM
                 ' Only the first data row is used. Its third field, minus the first three
                 ' characters, becomes the base of the file names. Too few fields or a shorter
                 ' value throws, and the Catch reports it.
-                maind = (parser.ReadFields())(2).Substring(3)
+                strIryoCodeSub = parser.ReadFields()(2).Substring(3)
                 parser.Close()
                 parser.Dispose()
 
-                strMeisaiFDFile = "J" & maind
+                strMeisaiFDFile = "J" & strIryoCodeSub
 
                 '請求対象月の申請書MSTファイル名の取得
 
@@ -320,14 +320,14 @@ Public Class frmToriatukaiYM
 
     Private Sub frmToriatukaiYM_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then      'エンター
-            Dim tFlag As Boolean = True
+            Dim keepEnter As Boolean = True
             ' Enter moves focus only from a combo box. Shift+Enter moves it backwards. KeyPreview,
             ' set in Load, lets the form see the key first.
             If TypeOf Me.ActiveControl Is ComboBox Then
-                tFlag = False
+                keepEnter = False
             End If
 
-            If tFlag = False Then
+            If keepEnter = False Then
                 Dim isForward As Boolean = _
                            Not (e.Modifiers = Keys.Shift)
                 Me.SelectNextControl(Me.ActiveControl, isForward, True, True, True)

@@ -29,7 +29,7 @@ Module mdlErrCheck
 
         ' Checks the recipient number, sex, birth date, name spacing, insurer number and insured
         ' card number in aryData. Each problem is appended as a message and checking continues.
-        Dim intBT As Integer
+        Dim intSicyoNo As Integer
 
         '翌月が13月の場合は、翌年の1月にする
         If strTempToriatukaiJigetu.Substring(3, 2) = "13" Then
@@ -68,8 +68,8 @@ Module mdlErrCheck
                     Else
                         '-- 1.2 OK (桁数は１１桁)
                         '-- [1.3] マスタ存在チェック
-                        intBT = CInt(aryData(0).ToString().Substring(0, 2))
-                        Select Case intBT
+                        intSicyoNo = CInt(aryData(0).ToString().Substring(0, 2))
+                        Select Case intSicyoNo
 
                             ' Only these two-digit prefixes of the recipient number are accepted.
                             ' Any other prefix is reported as an unknown municipality number.
@@ -750,7 +750,7 @@ Module mdlErrCheck
                     ' At most three meals per day are allowed: in a 30-day month the limit is 90,
                     ' and with 10 actual days it is 30. The ElseIf chain reports only the first
                     ' limit broken, and the inpatient class is tested only when both counts pass.
-                    If CInt(aryData(28)) > CInt(intDT * 3) Then
+                    If CInt(aryData(28)) > intDT * 3 Then
                         aryKanErrMsg.Add("【食事　回数】 診療年月の日数 * 3 の回数を超えています。")
                     ElseIf CInt(aryData(28)) > CInt(aryData(17)) * 3 Then
                         aryKanErrMsg.Add("【食事　回数】 診療実日数 * 3 の回数を超えています。")
@@ -813,7 +813,7 @@ Module mdlErrCheck
                 If bolOK Then
                     ' For first public-expense meals the code test and the count limits run
                     ' independently, so both kinds of message can appear together.
-                    If CInt(aryData(31)) > CInt(intDT * 3) Then
+                    If CInt(aryData(31)) > intDT * 3 Then
                         aryKanErrMsg.Add("【第一公費食事　回数】 診療年月の日数 * 3 の回数を超えています。")
                     ElseIf CInt(aryData(31)) > CInt(aryData(17)) * 3 Then
                         aryKanErrMsg.Add("【第一公費食事　回数】 診療実日数 * 3 の回数を超えています。")
@@ -866,7 +866,7 @@ Module mdlErrCheck
                     aryKanErrMsg.Add("【第二公費食事　回数】 医療機関コードを確認してください。点数区分は1および3でなければいけません。")
                 End If
                 If bolOK Then
-                    If CInt(aryData(34)) > CInt(intDT * 3) Then
+                    If CInt(aryData(34)) > intDT * 3 Then
                         aryKanErrMsg.Add("【第二公費食事　回数】 診療年月の日数 * 3 の回数を超えています。")
                     ElseIf CInt(aryData(34)) > CInt(aryData(17)) * 3 Then
                         aryKanErrMsg.Add("【第二公費食事　回数】 診療実日数 * 3 の回数を超えています。")
