@@ -52,22 +52,22 @@ Public Class frmJyukyusyaEntry
                    cmbMonth.Text.PadLeft(2, "0"c) & cmbDay.Text.PadLeft(2, "0"c)
 
         '値を配列に格納
-        aryJyukyusya(0) = txtJyukyusyaNo.Text               '受給者番号 
+        aryJyukyusya(idxJyukyusyaNo) = txtJyukyusyaNo.Text               '受給者番号 
         ' Katakana conversion runs first so hiragana typed through the IME also ends up
         ' half-width; for example やまだ becomes ﾔﾏﾀﾞ, and the voiced mark takes its own character,
         ' so the stored name can be longer than what was typed.
-        aryJyukyusya(1) = StrConv(txtNameKana.Text, VbStrConv.Katakana)                  '受給者氏名（カナ）
-        aryJyukyusya(1) = StrConv(aryJyukyusya(1), VbStrConv.Narrow)                     '受給者氏名（カナ）
-        aryJyukyusya(2) = txtNameKanji.Text                 '受給者氏名（漢字）
-        aryJyukyusya(3) = strSex                            '性別
+        aryJyukyusya(idxNameKana) = StrConv(txtNameKana.Text, VbStrConv.Katakana)                  '受給者氏名（カナ）
+        aryJyukyusya(idxNameKana) = StrConv(aryJyukyusya(idxNameKana), VbStrConv.Narrow)                     '受給者氏名（カナ）
+        aryJyukyusya(idxNameKanji) = txtNameKanji.Text                 '受給者氏名（漢字）
+        aryJyukyusya(idxSex) = strSex                            '性別
         ' One era digit plus zero-padded year, month and day; for example era 3, year 5, month 3,
         ' day 7 gives "3050307", and an empty month or day becomes "00".
-        aryJyukyusya(4) = strBirth                          '生年月日
+        aryJyukyusya(idxBirth) = strBirth                          '生年月日
         ' Padding happens before the width conversion; for example "1234" is stored as "00001234".
-        aryJyukyusya(5) = StrConv(txtHokensyaNo.Text.PadLeft(8, "0"c), VbStrConv.Narrow)    '保険者番号
+        aryJyukyusya(idxHokensyaNo) = StrConv(txtHokensyaNo.Text.PadLeft(8, "0"c), VbStrConv.Narrow)    '保険者番号
         ' The symbol is stored full-width, while the numeric fields are stored half-width.
-        aryJyukyusya(6) = StrConv(txtHihoKigou.Text, VbStrConv.Wide)                        '被保険者証記号
-        aryJyukyusya(7) = StrConv(txtHihoNo.Text, VbStrConv.Narrow)                         '被保険者証番号
+        aryJyukyusya(idxHihoKigou) = StrConv(txtHihoKigou.Text, VbStrConv.Wide)                        '被保険者証記号
+        aryJyukyusya(idxHihoNo) = StrConv(txtHihoNo.Text, VbStrConv.Narrow)                         '被保険者証番号
 
         '項目チェック
         If Jyukyusya_Komoku_Check(aryJyukyusya) = False Then
@@ -97,7 +97,7 @@ Public Class frmJyukyusyaEntry
                     strWork = objParser.ReadFields()    '読込
 
                     '受給者番号の既存データチェック
-                    If strWork(0) = aryJyukyusya(0) Then
+                    If strWork(idxJyukyusyaNo) = aryJyukyusya(idxJyukyusyaNo) Then
                         aryJksErrMsg.Add("【受給者番号】" & " 入力された受給者番号はすでに登録されています。")
                         ' Stops at the first match; one duplicate message is enough to block the
                         ' entry.

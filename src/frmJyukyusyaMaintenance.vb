@@ -12,25 +12,25 @@ Public Class frmJyukyusyaMaintenance
         ' キー制御
         Me.KeyPreview = True
         ' 生年月日の分割
-        BirthPart(aryJyukyusya(4))
+        BirthPart(aryJyukyusya(idxBirth))
         ' 性別（数→漢字）
-        If aryJyukyusya(3) <> "" Then
-            sexChangeN(aryJyukyusya(3))
+        If aryJyukyusya(idxSex) <> "" Then
+            sexChangeN(aryJyukyusya(idxSex))
         Else
             strSex = ""
         End If
         ' 画面へ表示
-        txtJyukyusyaNo.Text = aryJyukyusya(0)               '受給資格者番号
+        txtJyukyusyaNo.Text = aryJyukyusya(idxJyukyusyaNo)               '受給資格者番号
         txtNengo.Text = aryBirth(idxNengo)                  '生年月日（和暦）：年号
         txtYear.Text = aryBirth(idxYear)                    '生年月日（和暦）：年
         cmbMonth.Text = aryBirth(idxMonth)                  '生年月日（和暦）：月
         cmbDay.Text = aryBirth(idxDay)                      '生年月日（和暦）：日
         cmbSex.Text = strSex                                '性別
-        txtNameKana.Text = aryJyukyusya(1)                  '受給資格者氏名（カナ）
-        txtNameKanji.Text = aryJyukyusya(2)                 '受給資格者氏名（漢字）
-        txtHokensyaNo.Text = aryJyukyusya(5)                '被保険者証：保険者番号
-        txtHihoKigou.Text = aryJyukyusya(6)                 '被保険者証：記号
-        txtHihoNo.Text = aryJyukyusya(7)                    '被保険者証：番号
+        txtNameKana.Text = aryJyukyusya(idxNameKana)                  '受給資格者氏名（カナ）
+        txtNameKanji.Text = aryJyukyusya(idxNameKanji)                 '受給資格者氏名（漢字）
+        txtHokensyaNo.Text = aryJyukyusya(idxHokensyaNo)                '被保険者証：保険者番号
+        txtHihoKigou.Text = aryJyukyusya(idxHihoKigou)                 '被保険者証：記号
+        txtHihoNo.Text = aryJyukyusya(idxHihoNo)                    '被保険者証：番号
     End Sub
 
     Private Sub btnSyusei_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSyusei.Click
@@ -48,19 +48,19 @@ Public Class frmJyukyusyaMaintenance
         strBirth = txtNengo.Text + txtYear.Text.PadLeft(2, "0"c) + cmbMonth.Text.PadLeft(2, "0"c) + cmbDay.Text.PadLeft(2, "0"c)
 
         '【データセットの準備】
-        aryJyukyusya(0) = txtJyukyusyaNo.Text                                                   ' 受給資格者番号
+        aryJyukyusya(idxJyukyusyaNo) = txtJyukyusyaNo.Text                                                   ' 受給資格者番号
         ' Hiragana is first made katakana, and the next line makes it half-width.
-        aryJyukyusya(1) = StrConv(txtNameKana.Text, VbStrConv.Katakana)                         ' 受給資格者氏名（カナ）
-        aryJyukyusya(1) = StrConv(aryJyukyusya(1), VbStrConv.Narrow)                            ' 受給資格者氏名（カナ）：半角
-        aryJyukyusya(2) = txtNameKanji.Text                                                     ' 受給資格者氏名（漢字）
-        aryJyukyusya(3) = strSex                                                                ' 性別
-        aryJyukyusya(4) = strBirth                                                              ' 生年月日（和暦）
+        aryJyukyusya(idxNameKana) = StrConv(txtNameKana.Text, VbStrConv.Katakana)                         ' 受給資格者氏名（カナ）
+        aryJyukyusya(idxNameKana) = StrConv(aryJyukyusya(idxNameKana), VbStrConv.Narrow)                            ' 受給資格者氏名（カナ）：半角
+        aryJyukyusya(idxNameKanji) = txtNameKanji.Text                                                     ' 受給資格者氏名（漢字）
+        aryJyukyusya(idxSex) = strSex                                                                ' 性別
+        aryJyukyusya(idxBirth) = strBirth                                                              ' 生年月日（和暦）
         ' The number is left-padded to 8 characters before narrowing, so "1234" becomes
         ' "00001234".
-        aryJyukyusya(5) = StrConv(txtHokensyaNo.Text.PadLeft(8, "0"c), VbStrConv.Narrow)        ' 保険者番号：半角
+        aryJyukyusya(idxHokensyaNo) = StrConv(txtHokensyaNo.Text.PadLeft(8, "0"c), VbStrConv.Narrow)        ' 保険者番号：半角
         ' The symbol is stored full-width, while the two numbers are stored half-width.
-        aryJyukyusya(6) = StrConv(txtHihoKigou.Text, VbStrConv.Wide)                            ' 被保険者証：記号：全角
-        aryJyukyusya(7) = StrConv(txtHihoNo.Text, VbStrConv.Narrow)                             ' 被保険者証：番号：半角
+        aryJyukyusya(idxHihoKigou) = StrConv(txtHihoKigou.Text, VbStrConv.Wide)                            ' 被保険者証：記号：全角
+        aryJyukyusya(idxHihoNo) = StrConv(txtHihoNo.Text, VbStrConv.Narrow)                             ' 被保険者証：番号：半角
 
         '【エラーチェック】
         '   受給者項目チェック
@@ -85,7 +85,7 @@ Public Class frmJyukyusyaMaintenance
                     cntData = cntData + 1
                     Dim readData As String() = objDataReader.ReadFields()
 
-                    If readData(0) = aryJyukyusya(0) Then      ' マスタデータ内に同一データが存在した場合
+                    If readData(idxJyukyusyaNo) = aryJyukyusya(idxJyukyusyaNo) Then      ' マスタデータ内に同一データが存在した場合
                         ' A match on the row being edited is not a duplicate. A match on any other row
                         ' stops the scan at the first clash.
                         If cntData = intSyuseiKey Then         ' 修正レコード番号と現在番号が同じ場合

@@ -122,12 +122,12 @@ Public Class frmJyukyusyaSearch
                 Else
                     ' Prefix match: input "123" takes the first 3 characters, so "12345678901"
                     ' matches. A field shorter than the input is compared whole.
-                    sJno = Microsoft.VisualBasic.Left(aryData(0), sLenJno)
+                    sJno = Microsoft.VisualBasic.Left(aryData(idxJyukyusyaNo), sLenJno)
                 End If
                 If sLenName = 0 Then
                     sName = "Nothing"
                 Else
-                    sName = Microsoft.VisualBasic.Left(aryData(1), sLenName)
+                    sName = Microsoft.VisualBasic.Left(aryData(idxNameKana), sLenName)
                 End If
 
                 ' Counted for every data line, matched or not, so the row number always equals the
@@ -566,12 +566,12 @@ Public Class frmJyukyusyaSearch
         Dim msgTitle As String = "(setGrid)"
         Try
             dr = dt.NewRow
-            dr(idxRJyukyusyaNo) = aryData(0)
-            dr(idxRNameKana) = aryData(1)
-            dr(idxRNameKanji) = aryData(2)
+            dr(idxRJyukyusyaNo) = aryData(idxJyukyusyaNo)
+            dr(idxRNameKana) = aryData(idxNameKana)
+            dr(idxRNameKanji) = aryData(idxNameKanji)
             ' Field 3 is skipped in the grid. In the export header that position is 性別.
-            dr(idxRBirth) = aryData(4)
-            dr(idxRHokensyaNo) = aryData(5)
+            dr(idxRBirth) = aryData(idxBirth)
+            dr(idxRHokensyaNo) = aryData(idxHokensyaNo)
             dr(idxRGyoNo) = cntGyo
             dt.Rows.Add(dr)
 

@@ -111,63 +111,63 @@ Public Class frmMainMenu
                 aryMeisai = objReader.ReadFields
 
                 '氏名補正 
-                aryMeisai(1) = StrConv(aryMeisai(1), VbStrConv.Narrow)    'カナを半角へ
-                aryMeisai(2) = StrConv(aryMeisai(2), VbStrConv.Wide)      '漢字等を全角へ
+                aryMeisai(idxNameKana) = StrConv(aryMeisai(idxNameKana), VbStrConv.Narrow)    'カナを半角へ
+                aryMeisai(idxNameKanji) = StrConv(aryMeisai(idxNameKanji), VbStrConv.Wide)      '漢字等を全角へ
                 ' Widths are measured after conversion. Half-width kana are one byte each, and a
                 ' voiced kana becomes two characters, so the 15- and 20-character pads of fields 7
                 ' and 1 count the separate sound mark.
-                aryMeisai(7) = StrConv(aryMeisai(7), VbStrConv.Narrow)    '半角へ
+                aryMeisai(idxHihoNo) = StrConv(aryMeisai(idxHihoNo), VbStrConv.Narrow)    '半角へ
                 ' The record below pads by characters, but its widths are bytes in code page 932,
                 ' where these wide characters take two bytes each. Subtracting the extra bytes
                 ' from the width corrects for that. A 5-character full-width name is 10 bytes, so
                 ' it is padded to 19 characters, giving 5×2 + 14 = 24 bytes. PadRight never
                 ' truncates, so a longer value widens the record. A name of more than 24
                 ' full-width characters (20 for field 6) makes the width negative and throws.
-                aryMeisai(6) = StrConv(aryMeisai(6), VbStrConv.Wide)      '全角へ
+                aryMeisai(idxHihoKigou) = StrConv(aryMeisai(idxHihoKigou), VbStrConv.Wide)      '全角へ
 
                 '提出用データ作成
                 objWriter.WriteLine( _
-                                     aryMeisai(8).PadLeft(5, "0") & _
-                                     aryMeisai(9).PadLeft(5, "0") & _
-                                     aryMeisai(10).PadLeft(10, "0") & _
-                                     aryMeisai(0).PadLeft(11, "0") & _
-                                     StrConv(aryMeisai(1), VbStrConv.Narrow).PadRight(20, " ") & _
-                                     aryMeisai(2).PadRight(24 - (System.Text.Encoding.GetEncoding(932).GetByteCount(aryMeisai(2)) - aryMeisai(2).Length), " ") & _
-                                     aryMeisai(11).PadLeft(2, "0") & _
-                                     aryMeisai(5).PadLeft(8, "0") & _
-                                     aryMeisai(6).PadRight(20 - (System.Text.Encoding.GetEncoding(932).GetByteCount(aryMeisai(6)) - aryMeisai(6).Length), " ") & _
-                                     aryMeisai(7).PadRight(15, " ") & _
-                                     aryMeisai(3).PadLeft(1, "0") & _
-                                     aryMeisai(4).PadLeft(7, "0") & _
-                                     aryMeisai(12).PadLeft(1, "0") & _
-                                     aryMeisai(13).PadLeft(1, "0") & _
-                                     aryMeisai(14).PadLeft(1, "0") & _
-                                     aryMeisai(15).PadLeft(1, "0") & _
-                                     aryMeisai(16).PadLeft(2, "0") & _
-                                     aryMeisai(17).PadLeft(2, "0") & _
-                                     aryMeisai(18).PadLeft(8, "0") & _
+                                     aryMeisai(idxToriatukai).PadLeft(5, "0") & _
+                                     aryMeisai(idxSinryogetu).PadLeft(5, "0") & _
+                                     aryMeisai(idxIryoCode).PadLeft(10, "0") & _
+                                     aryMeisai(idxJyukyusyaNo).PadLeft(11, "0") & _
+                                     StrConv(aryMeisai(idxNameKana), VbStrConv.Narrow).PadRight(20, " ") & _
+                                     aryMeisai(idxNameKanji).PadRight(24 - (System.Text.Encoding.GetEncoding(932).GetByteCount(aryMeisai(idxNameKanji)) - aryMeisai(idxNameKanji).Length), " ") & _
+                                     aryMeisai(idxSinryoka).PadLeft(2, "0") & _
+                                     aryMeisai(idxHokensyaNo).PadLeft(8, "0") & _
+                                     aryMeisai(idxHihoKigou).PadRight(20 - (System.Text.Encoding.GetEncoding(932).GetByteCount(aryMeisai(idxHihoKigou)) - aryMeisai(idxHihoKigou).Length), " ") & _
+                                     aryMeisai(idxHihoNo).PadRight(15, " ") & _
+                                     aryMeisai(idxSex).PadLeft(1, "0") & _
+                                     aryMeisai(idxBirth).PadLeft(7, "0") & _
+                                     aryMeisai(idxNyugai).PadLeft(1, "0") & _
+                                     aryMeisai(idxHiho).PadLeft(1, "0") & _
+                                     aryMeisai(idxHonnin).PadLeft(1, "0") & _
+                                     aryMeisai(idxCyoki).PadLeft(1, "0") & _
+                                     aryMeisai(idxKyufu).PadLeft(2, "0") & _
+                                     aryMeisai(idxNissu).PadLeft(2, "0") & _
+                                     aryMeisai(idxTensu).PadLeft(8, "0") & _
                                      "0" & _
-                                     aryMeisai(19).PadLeft(8, "0") & _
+                                     aryMeisai(idxIchibufutan).PadLeft(8, "0") & _
                                      "000000" & _
-                                     aryMeisai(20).PadLeft(2, "0") & _
-                                     aryMeisai(21).PadLeft(2, "0") & _
-                                     aryMeisai(22).PadLeft(8, "0") & _
+                                     aryMeisai(idxKouhi1HoubetuNo).PadLeft(2, "0") & _
+                                     aryMeisai(idxKouhi1Nissu).PadLeft(2, "0") & _
+                                     aryMeisai(idxKouhi1Tensu).PadLeft(8, "0") & _
                                      "0000000" & _
-                                     aryMeisai(23).PadLeft(6, "0") & _
-                                     aryMeisai(24).PadLeft(2, "0") & _
-                                     aryMeisai(25).PadLeft(2, "0") & _
-                                     aryMeisai(26).PadLeft(8, "0") & _
+                                     aryMeisai(idxKouhi1Futan).PadLeft(6, "0") & _
+                                     aryMeisai(idxKouhi2HoubetuNo).PadLeft(2, "0") & _
+                                     aryMeisai(idxKouhi2Nissu).PadLeft(2, "0") & _
+                                     aryMeisai(idxKouhi2Tensu).PadLeft(8, "0") & _
                                      "0000000" & _
-                                     aryMeisai(27).PadLeft(6, "0") & _
-                                     aryMeisai(28).PadLeft(2, "0") & _
-                                     aryMeisai(29).PadLeft(6, "0") & _
-                                     aryMeisai(30).PadLeft(6, "0") & _
-                                     aryMeisai(31).PadLeft(2, "0") & _
-                                     aryMeisai(32).PadLeft(6, "0") & _
-                                     aryMeisai(33).PadLeft(6, "0") & _
-                                     aryMeisai(34).PadLeft(2, "0") & _
-                                     aryMeisai(35).PadLeft(6, "0") & _
-                                     aryMeisai(36).PadLeft(6, "0") & _
+                                     aryMeisai(idxKouhi2Futan).PadLeft(6, "0") & _
+                                     aryMeisai(idxSyokuKai).PadLeft(2, "0") & _
+                                     aryMeisai(idxSyokuRyoyo).PadLeft(6, "0") & _
+                                     aryMeisai(idxSyokuFutan).PadLeft(6, "0") & _
+                                     aryMeisai(idxKouSyoku1Kai).PadLeft(2, "0") & _
+                                     aryMeisai(idxKouSyoku1Ryoyo).PadLeft(6, "0") & _
+                                     aryMeisai(idxKouSyoku1Futan).PadLeft(6, "0") & _
+                                     aryMeisai(idxKouSyoku2Kai).PadLeft(2, "0") & _
+                                     aryMeisai(idxKouSyoku2Ryoyo).PadLeft(6, "0") & _
+                                     aryMeisai(idxKouSyoku2Futan).PadLeft(6, "0") & _
                                      "00000000000" & _
                                      Space(38))
             Loop
@@ -311,8 +311,8 @@ Public Class frmMainMenu
                 ' from the raw field 0. The export pads that field to 11 characters on the left,
                 ' so both views agree only when the stored value is already 11 characters long. A
                 ' value under 3 characters throws and the summary stops.
-                strSicyoCode = aryMeisai(0).Substring(0, 2)
-                strJigyoCode = aryMeisai(0).Substring(2, 1)
+                strSicyoCode = aryMeisai(idxJyukyusyaNo).Substring(0, 2)
+                strJigyoCode = aryMeisai(idxJyukyusyaNo).Substring(2, 1)
 
                 ' Codes not listed here fall to Case Else and are counted nowhere, not even in the
                 ' total row. The sheet's totals can therefore be smaller than the number of rows
@@ -455,25 +455,25 @@ Public Class frmMainMenu
             Select Case strJigyoCode
                 '医療
                 Case "0", "1", "2"
-                    ary2Soukatu(idxSicyo, 0) = ary2Soukatu(idxSicyo, 0) + 1
-                    ary2Soukatu(idxAll, 0) = ary2Soukatu(idxAll, 0) + 1
+                    ary2Soukatu(idxSicyo, idxCode012) = ary2Soukatu(idxSicyo, idxCode012) + 1
+                    ary2Soukatu(idxAll, idxCode012) = ary2Soukatu(idxAll, idxCode012) + 1
 
                     '一時
                 Case "3"
-                    ary2Soukatu(idxSicyo, 1) = ary2Soukatu(idxSicyo, 1) + 1
-                    ary2Soukatu(idxAll, 1) = ary2Soukatu(idxAll, 1) + 1
+                    ary2Soukatu(idxSicyo, idxCode3) = ary2Soukatu(idxSicyo, idxCode3) + 1
+                    ary2Soukatu(idxAll, idxCode3) = ary2Soukatu(idxAll, idxCode3) + 1
 
                 Case "4", "5"
-                    ary2Soukatu(idxSicyo, 2) = ary2Soukatu(idxSicyo, 2) + 1
-                    ary2Soukatu(idxAll, 2) = ary2Soukatu(idxAll, 2) + 1
+                    ary2Soukatu(idxSicyo, idxCode45) = ary2Soukatu(idxSicyo, idxCode45) + 1
+                    ary2Soukatu(idxAll, idxCode45) = ary2Soukatu(idxAll, idxCode45) + 1
 
                 Case "6", "7"
-                    ary2Soukatu(idxSicyo, 3) = ary2Soukatu(idxSicyo, 3) + 1
-                    ary2Soukatu(idxAll, 3) = ary2Soukatu(idxAll, 3) + 1
+                    ary2Soukatu(idxSicyo, idxCode67) = ary2Soukatu(idxSicyo, idxCode67) + 1
+                    ary2Soukatu(idxAll, idxCode67) = ary2Soukatu(idxAll, idxCode67) + 1
 
                 Case "8", "9"
-                    ary2Soukatu(idxSicyo, 4) = ary2Soukatu(idxSicyo, 4) + 1
-                    ary2Soukatu(idxAll, 4) = ary2Soukatu(idxAll, 4) + 1
+                    ary2Soukatu(idxSicyo, idxCode89) = ary2Soukatu(idxSicyo, idxCode89) + 1
+                    ary2Soukatu(idxAll, idxCode89) = ary2Soukatu(idxAll, idxCode89) + 1
 
                 Case Else
                     ' A type outside the cases above is left out of every column, including column
@@ -482,8 +482,8 @@ Public Class frmMainMenu
             End Select
 
             '件数
-            ary2Soukatu(idxSicyo, 5) = ary2Soukatu(idxSicyo, 5) + 1
-            ary2Soukatu(idxAll, 5) = ary2Soukatu(idxAll, 5) + 1
+            ary2Soukatu(idxSicyo, idxCodeAll) = ary2Soukatu(idxSicyo, idxCodeAll) + 1
+            ary2Soukatu(idxAll, idxCodeAll) = ary2Soukatu(idxAll, idxCodeAll) + 1
         Catch ex As Exception
             MessageBox.Show(ex.Message, strProc, MessageBoxButtons.OK, MessageBoxIcon.Error)
             Simati_Syukei = False
@@ -529,15 +529,15 @@ Public Class frmMainMenu
                 If strBuff.IndexOf("医療機関コード：") <> -1 Then
                     ' The label is kept and the value follows after full-width spaces, while the
                     ' 診療年月 placeholder below is replaced outright.
-                    strBuff = strBuff.Replace("医療機関コード：", "医療機関コード：　　" & aryUser(2))
+                    strBuff = strBuff.Replace("医療機関コード：", "医療機関コード：　　" & aryUser(idxUIryoCode))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("保険医療機関の") <> -1 Then
-                    strBuff = strBuff.Replace("保険医療機関の", "保険医療機関の　　" & aryUser(4))
+                    strBuff = strBuff.Replace("保険医療機関の", "保険医療機関の　　" & aryUser(idxUIryoAddress))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("名称及び所在地：") <> -1 Then
-                    strBuff = strBuff.Replace("名称及び所在地：", "名称及び所在地：　" & aryUser(3))
+                    strBuff = strBuff.Replace("名称及び所在地：", "名称及び所在地：　" & aryUser(idxUIryoName))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("診療年月") <> -1 Then
@@ -546,301 +546,301 @@ Public Class frmMainMenu
 
                     '福井市
                 ElseIf strBuff.IndexOf("福井市012") <> -1 Then
-                    strBuff = strBuff.Replace("福井市012", ary2Soukatu(idxFukui, 0))
+                    strBuff = strBuff.Replace("福井市012", ary2Soukatu(idxFukui, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("福井市3") <> -1 Then
-                    strBuff = strBuff.Replace("福井市3", ary2Soukatu(idxFukui, 1))
+                    strBuff = strBuff.Replace("福井市3", ary2Soukatu(idxFukui, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("福井市45") <> -1 Then
-                    strBuff = strBuff.Replace("福井市45", ary2Soukatu(idxFukui, 2))
+                    strBuff = strBuff.Replace("福井市45", ary2Soukatu(idxFukui, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("福井市67") <> -1 Then
-                    strBuff = strBuff.Replace("福井市67", ary2Soukatu(idxFukui, 3))
+                    strBuff = strBuff.Replace("福井市67", ary2Soukatu(idxFukui, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("福井市89") <> -1 Then
-                    strBuff = strBuff.Replace("福井市89", ary2Soukatu(idxFukui, 4))
+                    strBuff = strBuff.Replace("福井市89", ary2Soukatu(idxFukui, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("福井市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("福井市SUM", ary2Soukatu(idxFukui, 5))
+                    strBuff = strBuff.Replace("福井市SUM", ary2Soukatu(idxFukui, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '敦賀市
                 ElseIf strBuff.IndexOf("敦賀市012") <> -1 Then
-                    strBuff = strBuff.Replace("敦賀市012", ary2Soukatu(idxTuruga, 0))
+                    strBuff = strBuff.Replace("敦賀市012", ary2Soukatu(idxTuruga, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("敦賀市3") <> -1 Then
-                    strBuff = strBuff.Replace("敦賀市3", ary2Soukatu(idxTuruga, 1))
+                    strBuff = strBuff.Replace("敦賀市3", ary2Soukatu(idxTuruga, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("敦賀市45") <> -1 Then
-                    strBuff = strBuff.Replace("敦賀市45", ary2Soukatu(idxTuruga, 2))
+                    strBuff = strBuff.Replace("敦賀市45", ary2Soukatu(idxTuruga, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("敦賀市67") <> -1 Then
-                    strBuff = strBuff.Replace("敦賀市67", ary2Soukatu(idxTuruga, 3))
+                    strBuff = strBuff.Replace("敦賀市67", ary2Soukatu(idxTuruga, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("敦賀市89") <> -1 Then
-                    strBuff = strBuff.Replace("敦賀市89", ary2Soukatu(idxTuruga, 4))
+                    strBuff = strBuff.Replace("敦賀市89", ary2Soukatu(idxTuruga, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("敦賀市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("敦賀市SUM", ary2Soukatu(idxTuruga, 5))
+                    strBuff = strBuff.Replace("敦賀市SUM", ary2Soukatu(idxTuruga, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '小浜市
                 ElseIf strBuff.IndexOf("小浜市012") <> -1 Then
-                    strBuff = strBuff.Replace("小浜市012", ary2Soukatu(idxObama, 0))
+                    strBuff = strBuff.Replace("小浜市012", ary2Soukatu(idxObama, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("小浜市3") <> -1 Then
-                    strBuff = strBuff.Replace("小浜市3", ary2Soukatu(idxObama, 1))
+                    strBuff = strBuff.Replace("小浜市3", ary2Soukatu(idxObama, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("小浜市45") <> -1 Then
-                    strBuff = strBuff.Replace("小浜市45", ary2Soukatu(idxObama, 2))
+                    strBuff = strBuff.Replace("小浜市45", ary2Soukatu(idxObama, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("小浜市67") <> -1 Then
-                    strBuff = strBuff.Replace("小浜市67", ary2Soukatu(idxObama, 3))
+                    strBuff = strBuff.Replace("小浜市67", ary2Soukatu(idxObama, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("小浜市89") <> -1 Then
-                    strBuff = strBuff.Replace("小浜市89", ary2Soukatu(idxObama, 4))
+                    strBuff = strBuff.Replace("小浜市89", ary2Soukatu(idxObama, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("小浜市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("小浜市SUM", ary2Soukatu(idxObama, 5))
+                    strBuff = strBuff.Replace("小浜市SUM", ary2Soukatu(idxObama, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
                     '大野市
                 ElseIf strBuff.IndexOf("大野市012") <> -1 Then
-                    strBuff = strBuff.Replace("大野市012", ary2Soukatu(idxOono, 0))
+                    strBuff = strBuff.Replace("大野市012", ary2Soukatu(idxOono, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("大野市3") <> -1 Then
-                    strBuff = strBuff.Replace("大野市3", ary2Soukatu(idxOono, 1))
+                    strBuff = strBuff.Replace("大野市3", ary2Soukatu(idxOono, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("大野市45") <> -1 Then
-                    strBuff = strBuff.Replace("大野市45", ary2Soukatu(idxOono, 2))
+                    strBuff = strBuff.Replace("大野市45", ary2Soukatu(idxOono, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("大野市67") <> -1 Then
-                    strBuff = strBuff.Replace("大野市67", ary2Soukatu(idxOono, 3))
+                    strBuff = strBuff.Replace("大野市67", ary2Soukatu(idxOono, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("大野市89") <> -1 Then
-                    strBuff = strBuff.Replace("大野市89", ary2Soukatu(idxOono, 4))
+                    strBuff = strBuff.Replace("大野市89", ary2Soukatu(idxOono, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("大野市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("大野市SUM", ary2Soukatu(idxOono, 5))
+                    strBuff = strBuff.Replace("大野市SUM", ary2Soukatu(idxOono, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '勝山市
                 ElseIf strBuff.IndexOf("勝山市012") <> -1 Then
-                    strBuff = strBuff.Replace("勝山市012", ary2Soukatu(idxKatuyama, 0))
+                    strBuff = strBuff.Replace("勝山市012", ary2Soukatu(idxKatuyama, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("勝山市3") <> -1 Then
-                    strBuff = strBuff.Replace("勝山市3", ary2Soukatu(idxKatuyama, 1))
+                    strBuff = strBuff.Replace("勝山市3", ary2Soukatu(idxKatuyama, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("勝山市45") <> -1 Then
-                    strBuff = strBuff.Replace("勝山市45", ary2Soukatu(idxKatuyama, 2))
+                    strBuff = strBuff.Replace("勝山市45", ary2Soukatu(idxKatuyama, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("勝山市67") <> -1 Then
-                    strBuff = strBuff.Replace("勝山市67", ary2Soukatu(idxKatuyama, 3))
+                    strBuff = strBuff.Replace("勝山市67", ary2Soukatu(idxKatuyama, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("勝山市89") <> -1 Then
-                    strBuff = strBuff.Replace("勝山市89", ary2Soukatu(idxKatuyama, 4))
+                    strBuff = strBuff.Replace("勝山市89", ary2Soukatu(idxKatuyama, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("勝山市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("勝山市SUM", ary2Soukatu(idxKatuyama, 5))
+                    strBuff = strBuff.Replace("勝山市SUM", ary2Soukatu(idxKatuyama, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '鯖江市
                 ElseIf strBuff.IndexOf("鯖江市012") <> -1 Then
-                    strBuff = strBuff.Replace("鯖江市012", ary2Soukatu(idxSabae, 0))
+                    strBuff = strBuff.Replace("鯖江市012", ary2Soukatu(idxSabae, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("鯖江市3") <> -1 Then
-                    strBuff = strBuff.Replace("鯖江市3", ary2Soukatu(idxSabae, 1))
+                    strBuff = strBuff.Replace("鯖江市3", ary2Soukatu(idxSabae, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("鯖江市45") <> -1 Then
-                    strBuff = strBuff.Replace("鯖江市45", ary2Soukatu(idxSabae, 2))
+                    strBuff = strBuff.Replace("鯖江市45", ary2Soukatu(idxSabae, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("鯖江市67") <> -1 Then
-                    strBuff = strBuff.Replace("鯖江市67", ary2Soukatu(idxSabae, 3))
+                    strBuff = strBuff.Replace("鯖江市67", ary2Soukatu(idxSabae, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("鯖江市89") <> -1 Then
-                    strBuff = strBuff.Replace("鯖江市89", ary2Soukatu(idxSabae, 4))
+                    strBuff = strBuff.Replace("鯖江市89", ary2Soukatu(idxSabae, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("鯖江市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("鯖江市SUM", ary2Soukatu(idxSabae, 5))
+                    strBuff = strBuff.Replace("鯖江市SUM", ary2Soukatu(idxSabae, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     'あわら市
                 ElseIf strBuff.IndexOf("あわら市012") <> -1 Then
-                    strBuff = strBuff.Replace("あわら市012", ary2Soukatu(idxAwara, 0))
+                    strBuff = strBuff.Replace("あわら市012", ary2Soukatu(idxAwara, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("あわら市3") <> -1 Then
-                    strBuff = strBuff.Replace("あわら市3", ary2Soukatu(idxAwara, 1))
+                    strBuff = strBuff.Replace("あわら市3", ary2Soukatu(idxAwara, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("あわら市45") <> -1 Then
-                    strBuff = strBuff.Replace("あわら市45", ary2Soukatu(idxAwara, 2))
+                    strBuff = strBuff.Replace("あわら市45", ary2Soukatu(idxAwara, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("あわら市67") <> -1 Then
-                    strBuff = strBuff.Replace("あわら市67", ary2Soukatu(idxAwara, 3))
+                    strBuff = strBuff.Replace("あわら市67", ary2Soukatu(idxAwara, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("あわら市89") <> -1 Then
-                    strBuff = strBuff.Replace("あわら市89", ary2Soukatu(idxAwara, 4))
+                    strBuff = strBuff.Replace("あわら市89", ary2Soukatu(idxAwara, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("あわら市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("あわら市SUM", ary2Soukatu(idxAwara, 5))
+                    strBuff = strBuff.Replace("あわら市SUM", ary2Soukatu(idxAwara, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '越前市
                 ElseIf strBuff.IndexOf("越前市012") <> -1 Then
-                    strBuff = strBuff.Replace("越前市012", ary2Soukatu(idxEtizensi, 0))
+                    strBuff = strBuff.Replace("越前市012", ary2Soukatu(idxEtizensi, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前市3") <> -1 Then
-                    strBuff = strBuff.Replace("越前市3", ary2Soukatu(idxEtizensi, 1))
+                    strBuff = strBuff.Replace("越前市3", ary2Soukatu(idxEtizensi, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前市45") <> -1 Then
-                    strBuff = strBuff.Replace("越前市45", ary2Soukatu(idxEtizensi, 2))
+                    strBuff = strBuff.Replace("越前市45", ary2Soukatu(idxEtizensi, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前市67") <> -1 Then
-                    strBuff = strBuff.Replace("越前市67", ary2Soukatu(idxEtizensi, 3))
+                    strBuff = strBuff.Replace("越前市67", ary2Soukatu(idxEtizensi, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前市89") <> -1 Then
-                    strBuff = strBuff.Replace("越前市89", ary2Soukatu(idxEtizensi, 4))
+                    strBuff = strBuff.Replace("越前市89", ary2Soukatu(idxEtizensi, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("越前市SUM", ary2Soukatu(idxEtizensi, 5))
+                    strBuff = strBuff.Replace("越前市SUM", ary2Soukatu(idxEtizensi, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '坂井市
                 ElseIf strBuff.IndexOf("坂井市012") <> -1 Then
-                    strBuff = strBuff.Replace("坂井市012", ary2Soukatu(idxSakai, 0))
+                    strBuff = strBuff.Replace("坂井市012", ary2Soukatu(idxSakai, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("坂井市3") <> -1 Then
-                    strBuff = strBuff.Replace("坂井市3", ary2Soukatu(idxSakai, 1))
+                    strBuff = strBuff.Replace("坂井市3", ary2Soukatu(idxSakai, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("坂井市45") <> -1 Then
-                    strBuff = strBuff.Replace("坂井市45", ary2Soukatu(idxSakai, 2))
+                    strBuff = strBuff.Replace("坂井市45", ary2Soukatu(idxSakai, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("坂井市67") <> -1 Then
-                    strBuff = strBuff.Replace("坂井市67", ary2Soukatu(idxSakai, 3))
+                    strBuff = strBuff.Replace("坂井市67", ary2Soukatu(idxSakai, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("坂井市89") <> -1 Then
-                    strBuff = strBuff.Replace("坂井市89", ary2Soukatu(idxSakai, 4))
+                    strBuff = strBuff.Replace("坂井市89", ary2Soukatu(idxSakai, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("坂井市SUM") <> -1 Then
-                    strBuff = strBuff.Replace("坂井市SUM", ary2Soukatu(idxSakai, 5))
+                    strBuff = strBuff.Replace("坂井市SUM", ary2Soukatu(idxSakai, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '池田町
                 ElseIf strBuff.IndexOf("池田町012") <> -1 Then
-                    strBuff = strBuff.Replace("池田町012", ary2Soukatu(idxIkeda, 0))
+                    strBuff = strBuff.Replace("池田町012", ary2Soukatu(idxIkeda, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("池田町3") <> -1 Then
-                    strBuff = strBuff.Replace("池田町3", ary2Soukatu(idxIkeda, 1))
+                    strBuff = strBuff.Replace("池田町3", ary2Soukatu(idxIkeda, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("池田町45") <> -1 Then
-                    strBuff = strBuff.Replace("池田町45", ary2Soukatu(idxIkeda, 2))
+                    strBuff = strBuff.Replace("池田町45", ary2Soukatu(idxIkeda, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("池田町67") <> -1 Then
-                    strBuff = strBuff.Replace("池田町67", ary2Soukatu(idxIkeda, 3))
+                    strBuff = strBuff.Replace("池田町67", ary2Soukatu(idxIkeda, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("池田町89") <> -1 Then
-                    strBuff = strBuff.Replace("池田町89", ary2Soukatu(idxIkeda, 4))
+                    strBuff = strBuff.Replace("池田町89", ary2Soukatu(idxIkeda, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("池田町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("池田町SUM", ary2Soukatu(idxIkeda, 5))
+                    strBuff = strBuff.Replace("池田町SUM", ary2Soukatu(idxIkeda, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '美浜町
                 ElseIf strBuff.IndexOf("美浜町012") <> -1 Then
-                    strBuff = strBuff.Replace("美浜町012", ary2Soukatu(idxMihama, 0))
+                    strBuff = strBuff.Replace("美浜町012", ary2Soukatu(idxMihama, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("美浜町3") <> -1 Then
-                    strBuff = strBuff.Replace("美浜町3", ary2Soukatu(idxMihama, 1))
+                    strBuff = strBuff.Replace("美浜町3", ary2Soukatu(idxMihama, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("美浜町45") <> -1 Then
-                    strBuff = strBuff.Replace("美浜町45", ary2Soukatu(idxMihama, 2))
+                    strBuff = strBuff.Replace("美浜町45", ary2Soukatu(idxMihama, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("美浜町67") <> -1 Then
-                    strBuff = strBuff.Replace("美浜町67", ary2Soukatu(idxMihama, 3))
+                    strBuff = strBuff.Replace("美浜町67", ary2Soukatu(idxMihama, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("美浜町89") <> -1 Then
-                    strBuff = strBuff.Replace("美浜町89", ary2Soukatu(idxMihama, 4))
+                    strBuff = strBuff.Replace("美浜町89", ary2Soukatu(idxMihama, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("美浜町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("美浜町SUM", ary2Soukatu(idxMihama, 5))
+                    strBuff = strBuff.Replace("美浜町SUM", ary2Soukatu(idxMihama, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '高浜町
                 ElseIf strBuff.IndexOf("高浜町012") <> -1 Then
-                    strBuff = strBuff.Replace("高浜町012", ary2Soukatu(idxTakahama, 0))
+                    strBuff = strBuff.Replace("高浜町012", ary2Soukatu(idxTakahama, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("高浜町3") <> -1 Then
-                    strBuff = strBuff.Replace("高浜町3", ary2Soukatu(idxTakahama, 1))
+                    strBuff = strBuff.Replace("高浜町3", ary2Soukatu(idxTakahama, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("高浜町45") <> -1 Then
-                    strBuff = strBuff.Replace("高浜町45", ary2Soukatu(idxTakahama, 2))
+                    strBuff = strBuff.Replace("高浜町45", ary2Soukatu(idxTakahama, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("高浜町67") <> -1 Then
-                    strBuff = strBuff.Replace("高浜町67", ary2Soukatu(idxTakahama, 3))
+                    strBuff = strBuff.Replace("高浜町67", ary2Soukatu(idxTakahama, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("高浜町89") <> -1 Then
-                    strBuff = strBuff.Replace("高浜町89", ary2Soukatu(idxTakahama, 4))
+                    strBuff = strBuff.Replace("高浜町89", ary2Soukatu(idxTakahama, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("高浜町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("高浜町SUM", ary2Soukatu(idxTakahama, 5))
+                    strBuff = strBuff.Replace("高浜町SUM", ary2Soukatu(idxTakahama, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '南越前町
@@ -848,152 +848,152 @@ Public Class frmMainMenu
                     ' Keep this branch ahead of the 越前町 branches below. Each 越前町 placeholder is a
                     ' substring of the matching 南越前町 one, so testing 越前町 first would turn 南越前町012
                     ' into 南 followed by the count.
-                    strBuff = strBuff.Replace("南越前町012", ary2Soukatu(idxMinamiEtizen, 0))
+                    strBuff = strBuff.Replace("南越前町012", ary2Soukatu(idxMinamiEtizen, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("南越前町3") <> -1 Then
-                    strBuff = strBuff.Replace("南越前町3", ary2Soukatu(idxMinamiEtizen, 1))
+                    strBuff = strBuff.Replace("南越前町3", ary2Soukatu(idxMinamiEtizen, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("南越前町45") <> -1 Then
-                    strBuff = strBuff.Replace("南越前町45", ary2Soukatu(idxMinamiEtizen, 2))
+                    strBuff = strBuff.Replace("南越前町45", ary2Soukatu(idxMinamiEtizen, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("南越前町67") <> -1 Then
-                    strBuff = strBuff.Replace("南越前町67", ary2Soukatu(idxMinamiEtizen, 3))
+                    strBuff = strBuff.Replace("南越前町67", ary2Soukatu(idxMinamiEtizen, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("南越前町89") <> -1 Then
-                    strBuff = strBuff.Replace("南越前町89", ary2Soukatu(idxMinamiEtizen, 4))
+                    strBuff = strBuff.Replace("南越前町89", ary2Soukatu(idxMinamiEtizen, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("南越前町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("南越前町SUM", ary2Soukatu(idxMinamiEtizen, 5))
+                    strBuff = strBuff.Replace("南越前町SUM", ary2Soukatu(idxMinamiEtizen, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '越前町
                 ElseIf strBuff.IndexOf("越前町012") <> -1 Then
-                    strBuff = strBuff.Replace("越前町012", ary2Soukatu(idxEtizencyou, 0))
+                    strBuff = strBuff.Replace("越前町012", ary2Soukatu(idxEtizencyou, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前町3") <> -1 Then
-                    strBuff = strBuff.Replace("越前町3", ary2Soukatu(idxEtizencyou, 1))
+                    strBuff = strBuff.Replace("越前町3", ary2Soukatu(idxEtizencyou, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前町45") <> -1 Then
-                    strBuff = strBuff.Replace("越前町45", ary2Soukatu(idxEtizencyou, 2))
+                    strBuff = strBuff.Replace("越前町45", ary2Soukatu(idxEtizencyou, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前町67") <> -1 Then
-                    strBuff = strBuff.Replace("越前町67", ary2Soukatu(idxEtizencyou, 3))
+                    strBuff = strBuff.Replace("越前町67", ary2Soukatu(idxEtizencyou, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前町89") <> -1 Then
-                    strBuff = strBuff.Replace("越前町89", ary2Soukatu(idxEtizencyou, 4))
+                    strBuff = strBuff.Replace("越前町89", ary2Soukatu(idxEtizencyou, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("越前町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("越前町SUM", ary2Soukatu(idxEtizencyou, 5))
+                    strBuff = strBuff.Replace("越前町SUM", ary2Soukatu(idxEtizencyou, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '若狭町
                 ElseIf strBuff.IndexOf("若狭町012") <> -1 Then
-                    strBuff = strBuff.Replace("若狭町012", ary2Soukatu(idxWakasa, 0))
+                    strBuff = strBuff.Replace("若狭町012", ary2Soukatu(idxWakasa, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("若狭町3") <> -1 Then
-                    strBuff = strBuff.Replace("若狭町3", ary2Soukatu(idxWakasa, 1))
+                    strBuff = strBuff.Replace("若狭町3", ary2Soukatu(idxWakasa, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("若狭町45") <> -1 Then
-                    strBuff = strBuff.Replace("若狭町45", ary2Soukatu(idxWakasa, 2))
+                    strBuff = strBuff.Replace("若狭町45", ary2Soukatu(idxWakasa, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("若狭町67") <> -1 Then
-                    strBuff = strBuff.Replace("若狭町67", ary2Soukatu(idxWakasa, 3))
+                    strBuff = strBuff.Replace("若狭町67", ary2Soukatu(idxWakasa, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("若狭町89") <> -1 Then
-                    strBuff = strBuff.Replace("若狭町89", ary2Soukatu(idxWakasa, 4))
+                    strBuff = strBuff.Replace("若狭町89", ary2Soukatu(idxWakasa, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("若狭町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("若狭町SUM", ary2Soukatu(idxWakasa, 5))
+                    strBuff = strBuff.Replace("若狭町SUM", ary2Soukatu(idxWakasa, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '永平寺町
                 ElseIf strBuff.IndexOf("永平寺町012") <> -1 Then
-                    strBuff = strBuff.Replace("永平寺町012", ary2Soukatu(idxEiheiji, 0))
+                    strBuff = strBuff.Replace("永平寺町012", ary2Soukatu(idxEiheiji, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("永平寺町3") <> -1 Then
-                    strBuff = strBuff.Replace("永平寺町3", ary2Soukatu(idxEiheiji, 1))
+                    strBuff = strBuff.Replace("永平寺町3", ary2Soukatu(idxEiheiji, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("永平寺町45") <> -1 Then
-                    strBuff = strBuff.Replace("永平寺町45", ary2Soukatu(idxEiheiji, 2))
+                    strBuff = strBuff.Replace("永平寺町45", ary2Soukatu(idxEiheiji, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("永平寺町67") <> -1 Then
-                    strBuff = strBuff.Replace("永平寺町67", ary2Soukatu(idxEiheiji, 3))
+                    strBuff = strBuff.Replace("永平寺町67", ary2Soukatu(idxEiheiji, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("永平寺町89") <> -1 Then
-                    strBuff = strBuff.Replace("永平寺町89", ary2Soukatu(idxEiheiji, 4))
+                    strBuff = strBuff.Replace("永平寺町89", ary2Soukatu(idxEiheiji, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("永平寺町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("永平寺町SUM", ary2Soukatu(idxEiheiji, 5))
+                    strBuff = strBuff.Replace("永平寺町SUM", ary2Soukatu(idxEiheiji, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     'おおい町
                 ElseIf strBuff.IndexOf("おおい町012") <> -1 Then
-                    strBuff = strBuff.Replace("おおい町012", ary2Soukatu(idxOoi, 0))
+                    strBuff = strBuff.Replace("おおい町012", ary2Soukatu(idxOoi, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("おおい町3") <> -1 Then
-                    strBuff = strBuff.Replace("おおい町3", ary2Soukatu(idxOoi, 1))
+                    strBuff = strBuff.Replace("おおい町3", ary2Soukatu(idxOoi, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("おおい町45") <> -1 Then
-                    strBuff = strBuff.Replace("おおい町45", ary2Soukatu(idxOoi, 2))
+                    strBuff = strBuff.Replace("おおい町45", ary2Soukatu(idxOoi, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("おおい町67") <> -1 Then
-                    strBuff = strBuff.Replace("おおい町67", ary2Soukatu(idxOoi, 3))
+                    strBuff = strBuff.Replace("おおい町67", ary2Soukatu(idxOoi, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("おおい町89") <> -1 Then
-                    strBuff = strBuff.Replace("おおい町89", ary2Soukatu(idxOoi, 4))
+                    strBuff = strBuff.Replace("おおい町89", ary2Soukatu(idxOoi, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("おおい町SUM") <> -1 Then
-                    strBuff = strBuff.Replace("おおい町SUM", ary2Soukatu(idxOoi, 5))
+                    strBuff = strBuff.Replace("おおい町SUM", ary2Soukatu(idxOoi, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                     '合計
                 ElseIf strBuff.IndexOf("合計012") <> -1 Then
-                    strBuff = strBuff.Replace("合計012", ary2Soukatu(idxAll, 0))
+                    strBuff = strBuff.Replace("合計012", ary2Soukatu(idxAll, idxCode012))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("合計3") <> -1 Then
-                    strBuff = strBuff.Replace("合計3", ary2Soukatu(idxAll, 1))
+                    strBuff = strBuff.Replace("合計3", ary2Soukatu(idxAll, idxCode3))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("合計45") <> -1 Then
-                    strBuff = strBuff.Replace("合計45", ary2Soukatu(idxAll, 2))
+                    strBuff = strBuff.Replace("合計45", ary2Soukatu(idxAll, idxCode45))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("合計67") <> -1 Then
-                    strBuff = strBuff.Replace("合計67", ary2Soukatu(idxAll, 3))
+                    strBuff = strBuff.Replace("合計67", ary2Soukatu(idxAll, idxCode67))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("合計89") <> -1 Then
-                    strBuff = strBuff.Replace("合計89", ary2Soukatu(idxAll, 4))
+                    strBuff = strBuff.Replace("合計89", ary2Soukatu(idxAll, idxCode89))
                     objTmpltWriter.WriteLine(strBuff)
 
                 ElseIf strBuff.IndexOf("合計SUM") <> -1 Then
-                    strBuff = strBuff.Replace("合計SUM", ary2Soukatu(idxAll, 5))
+                    strBuff = strBuff.Replace("合計SUM", ary2Soukatu(idxAll, idxCodeAll))
                     objTmpltWriter.WriteLine(strBuff)
 
                 Else

@@ -45,10 +45,10 @@ Public Class frmSettingNengo
                 'DataRowをインスタンス化
                 dr = dt.NewRow
                 '読み込んだデータをDataRowに追加する。
-                dr(0) = aryData(0) 'コード
+                dr(idxRCodeNo) = aryData(idxRCodeNo) 'コード
                 ' A line with fewer than two fields throws here. The catch releases the file and
                 ' shows the message, and the grid stays empty.
-                dr(1) = aryData(1) '年号
+                dr(idxRNengo) = aryData(idxRNengo) '年号
                 '読み込んだDataRowをDataTableに追加
                 dt.Rows.Add(dr)
             End While

@@ -43,9 +43,9 @@ Public Class frmSettingUserInfo
                 grpIryo.Enabled = True
                 lblIryokikan.Visible = True
 
-                txtIryoCode.Text = aryUserData(2)
-                txtIryoName.Text = aryUserData(3)
-                txtIryoAddress.Text = aryUserData(4)
+                txtIryoCode.Text = aryUserData(idxUIryoCode)
+                txtIryoName.Text = aryUserData(idxUIryoName)
+                txtIryoAddress.Text = aryUserData(idxUIryoAddress)
                 txtIryoCode.Select()
 
             Else
@@ -72,11 +72,11 @@ Public Class frmSettingUserInfo
             End If
 
             '2.登録処理
-            aryUser(0) = txtUser.Text
-            aryUser(1) = txtPass1.Text
-            aryUser(2) = aryUserData(2)
-            aryUser(3) = aryUserData(3)
-            aryUser(4) = aryUserData(4)
+            aryUser(idxUUser) = txtUser.Text
+            aryUser(idxUPass) = txtPass1.Text
+            aryUser(idxUIryoCode) = aryUserData(idxUIryoCode)
+            aryUser(idxUIryoName) = aryUserData(idxUIryoName)
+            aryUser(idxUIryoAddress) = aryUserData(idxUIryoAddress)
 
             If MessageBox.Show("表示されたユーザー情報で修正します。", "修正確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then
                 Exit Sub
@@ -89,11 +89,11 @@ Public Class frmSettingUserInfo
             End If
 
             '2.登録処理
-            aryUser(2) = txtIryoCode.Text
-            aryUser(3) = txtIryoName.Text
-            aryUser(4) = StrConv(txtIryoAddress.Text, VbStrConv.Narrow)
-            aryUser(0) = aryUserData(0)
-            aryUser(1) = aryUserData(1)
+            aryUser(idxUIryoCode) = txtIryoCode.Text
+            aryUser(idxUIryoName) = txtIryoName.Text
+            aryUser(idxUIryoAddress) = StrConv(txtIryoAddress.Text, VbStrConv.Narrow)
+            aryUser(idxUUser) = aryUserData(idxUUser)
+            aryUser(idxUPass) = aryUserData(idxUPass)
 
             If MessageBox.Show("表示された医療機関情報で修正します。", "修正確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then
                 Exit Sub
@@ -107,7 +107,7 @@ Public Class frmSettingUserInfo
             Me.Cursor = Cursors.Default
             Exit Sub
         Else
-            strMeisaiFDFile = "J" & aryUser(2).Substring(3)
+            strMeisaiFDFile = "J" & aryUser(idxUIryoCode).Substring(3)
             strSinseisyoMST = "VALLEDOR_" & strToriGYM & "_" & strMeisaiFDFile & ".csv"
             strSinseisyoMST_BK = "VALLEDOR_" & strToriGYM & "_" & strMeisaiFDFile & "_BK.csv"
             strMeisaiFDFile = strMeisaiFDFile & ".txt"

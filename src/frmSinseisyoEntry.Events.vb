@@ -30,89 +30,89 @@ Partial Public Class frmSinseisyoEntry
                     cmbMonth.Text.PadLeft(2, "0"c) & cmbDay.Text.PadLeft(2, "0"c)
 
         ' コード順に針型テーブル作成
-        arySinseisyo(0) = txtJyukyusyaNo.Text                 ' 受給者番号
+        arySinseisyo(idxJyukyusyaNo) = txtJyukyusyaNo.Text                 ' 受給者番号
         ' Kana is converted to full-width katakana first and only then narrowed. Narrowing works
         ' on katakana, so doing these steps in the other order would leave hiragana input
         ' unconverted.
-        arySinseisyo(1) = StrConv(txtNameKana.Text, _
+        arySinseisyo(idxNameKana) = StrConv(txtNameKana.Text, _
                                         VbStrConv.Katakana, 0)              ' 漢字　⇒　カナ
-        arySinseisyo(1) = StrConv(arySinseisyo(1), _
+        arySinseisyo(idxNameKana) = StrConv(arySinseisyo(idxNameKana), _
                                         VbStrConv.Narrow, 0)                ' 全角　⇒　半角
-        arySinseisyo(2) = txtNameKanji.Text                    ' 氏名漢字
-        arySinseisyo(3) = strSex                                     ' 性別
-        arySinseisyo(4) = strBirth                                 ' 生年月日
+        arySinseisyo(idxNameKanji) = txtNameKanji.Text                    ' 氏名漢字
+        arySinseisyo(idxSex) = strSex                                     ' 性別
+        arySinseisyo(idxBirth) = strBirth                                 ' 生年月日
         ' Padding comes before narrowing and never shortens the value. For example, "1234" becomes
         ' "00001234", while a value longer than 8 characters is kept whole.
-        arySinseisyo(5) = _
+        arySinseisyo(idxHokensyaNo) = _
                 StrConv(txtHokensyaNo.Text.PadLeft(8, "0"c),
                                         VbStrConv.Narrow, 0)                     ' 保険者番号
         ' Unlike the number fields, the symbol is stored in full-width form.
-        arySinseisyo(6) = _
+        arySinseisyo(idxHihoKigou) = _
                 StrConv(txtHihoKigou.Text, VbStrConv.Wide, 0)                   ' 記号
-        arySinseisyo(7) = _
+        arySinseisyo(idxHihoNo) = _
                 StrConv(txtHihoNo.Text,
                             VbStrConv.Narrow, 0)                           ' 番号
-        arySinseisyo(8) = _
+        arySinseisyo(idxToriatukai) = _
                 txtToriatukai.Text                                 ' 取扱年月 
-        arySinseisyo(9) = _
+        arySinseisyo(idxSinryogetu) = _
                 txtSinryogetu.Text                                  ' 診療年月
-        arySinseisyo(10) = _
+        arySinseisyo(idxIryoCode) = _
                 txtIryoCode.Text                                    ' 医療機関コード
-        arySinseisyo(11) = _
+        arySinseisyo(idxSinryoka) = _
                 cmbSinryoka.Text.PadLeft(2, "0"c)                                     ' 診療科
-        arySinseisyo(12) = _
+        arySinseisyo(idxNyugai) = _
                 cmbNyugai.Text                                    ' 入外区分
-        arySinseisyo(13) = _
+        arySinseisyo(idxHiho) = _
                 cmbHiho.Text                                      ' 被保区分 
-        arySinseisyo(14) = _
+        arySinseisyo(idxHonnin) = _
                 cmbHonnin.Text                                    ' 本人家族区分
-        arySinseisyo(15) = _
+        arySinseisyo(idxCyoki) = _
                 cmbCyoki.Text                                     ' 長期区分
-        arySinseisyo(16) = _
+        arySinseisyo(idxKyufu) = _
                 cmbKyufu.Text.PadLeft(2, "0"c)                    ' 給付割合
-        arySinseisyo(17) = _
+        arySinseisyo(idxNissu) = _
                 txtNissu.Text                                       ' 日数
-        arySinseisyo(18) = _
+        arySinseisyo(idxTensu) = _
                 txtTensu.Text                                       ' 点数
-        arySinseisyo(19) = _
+        arySinseisyo(idxIchibufutan) = _
                 txtIchibufutan.Text                                           ' 一部負担金
 
-        arySinseisyo(20) = _
+        arySinseisyo(idxKouhi1HoubetuNo) = _
                 txtKouhi1HoubetuNo.Text                       ' 第1公費　法別番号
-        arySinseisyo(21) = _
+        arySinseisyo(idxKouhi1Nissu) = _
                 txtKouhi1Nissu.Text                              ' 第１公費　日数
-        arySinseisyo(22) = _
+        arySinseisyo(idxKouhi1Tensu) = _
                 txtKouhi1Tensu.Text                              ' 第1公費　点数
-        arySinseisyo(23) = _
+        arySinseisyo(idxKouhi1Futan) = _
                 txtKouhi1Futan.Text                             ' 第1公費　負担額
 
-        arySinseisyo(24) = _
+        arySinseisyo(idxKouhi2HoubetuNo) = _
                 txtKouhi2HoubetuNo.Text                       ' 第2公費　法別番号
-        arySinseisyo(25) = _
+        arySinseisyo(idxKouhi2Nissu) = _
                 txtKouhi2Nissu.Text                              ' 第2公費　日数
-        arySinseisyo(26) = _
+        arySinseisyo(idxKouhi2Tensu) = _
                 txtKouhi2Tensu.Text                              ' 第2公費　点数
-        arySinseisyo(27) = _
+        arySinseisyo(idxKouhi2Futan) = _
                 txtKouhi2Futan.Text                             ' 第2公費　負担額
 
-        arySinseisyo(28) = _
+        arySinseisyo(idxSyokuKai) = _
                 txtSyokuKai.Text                                   ' 食事　回数
-        arySinseisyo(29) = _
+        arySinseisyo(idxSyokuRyoyo) = _
                 txtSyokuRyoyo.Text                             ' 食事　療養費
-        arySinseisyo(30) = _
+        arySinseisyo(idxSyokuFutan) = _
                 txtSyokuFutan.Text                             ' 食事　負担額
-        arySinseisyo(31) = _
+        arySinseisyo(idxKouSyoku1Kai) = _
                 txtKouSyoku1Kai.Text                           ' 第1公費　食事　回数
-        arySinseisyo(32) = _
+        arySinseisyo(idxKouSyoku1Ryoyo) = _
                 txtKouSyoku1Ryoyo.Text                     ' 第1公費　食事　療養費
-        arySinseisyo(33) = _
+        arySinseisyo(idxKouSyoku1Futan) = _
                 txtKouSyoku1Futan.Text                     ' 第1公費　食事　負担額
 
-        arySinseisyo(34) = _
+        arySinseisyo(idxKouSyoku2Kai) = _
                 txtKouSyoku2Kai.Text                           ' 第2公費　食事　回数
-        arySinseisyo(35) = _
+        arySinseisyo(idxKouSyoku2Ryoyo) = _
                 txtKouSyoku2Ryoyo.Text                     ' 第2公費　食事　療養費
-        arySinseisyo(36) = _
+        arySinseisyo(idxKouSyoku2Futan) = _
                 txtKouSyoku2Futan.Text                     ' 第2公費　食事　負担額
 
         ' A False result ends the click at once. Messages that go into aryJksErrMsg and
@@ -463,30 +463,30 @@ Partial Public Class frmSinseisyoEntry
                     aryJyukyusya = Reader.ReadFields()
 
                     '１行目にあるフィールド値を確認する
-                    If txtJyukyusyaNo.Text = aryJyukyusya(0) Then     ' 受給資格者番号と一致したか
+                    If txtJyukyusyaNo.Text = aryJyukyusya(idxJyukyusyaNo) Then     ' 受給資格者番号と一致したか
 
                         ' A matching row must have at least 8 fields. A shorter row throws, and
                         ' the error is shown by the Catch below.
-                        Call BirthPart(aryJyukyusya(4))                 ' 古い形式の生年月日を変換
+                        Call BirthPart(aryJyukyusya(idxBirth))                 ' 古い形式の生年月日を変換
 
                         ' An empty sex field gives an empty combo text instead of a converted
                         ' value.
-                        If aryJyukyusya(3) <> "" Then
-                            Call sexChangeN(aryJyukyusya(3))            ' 性別を変換
+                        If aryJyukyusya(idxSex) <> "" Then
+                            Call sexChangeN(aryJyukyusya(idxSex))            ' 性別を変換
                         Else
                             strSex = ""
                         End If
-                        txtJyukyusyaNo.Text = aryJyukyusya(0)                    ' 受給者番号
-                        txtNameKana.Text = aryJyukyusya(1)                    ' 氏名
-                        txtNameKanji.Text = aryJyukyusya(2)                    ' 氏名
+                        txtJyukyusyaNo.Text = aryJyukyusya(idxJyukyusyaNo)                    ' 受給者番号
+                        txtNameKana.Text = aryJyukyusya(idxNameKana)                    ' 氏名
+                        txtNameKanji.Text = aryJyukyusya(idxNameKanji)                    ' 氏名
                         cmbSex.Text = strSex                            ' 性別
                         txtNengo.Text = aryBirth(idxNengo)                     ' 生年月日
                         txtYear.Text = aryBirth(idxYear)                      ' 生年月日
                         cmbMonth.Text = aryBirth(idxMonth)
                         cmbDay.Text = aryBirth(idxDay)                 ' 生年月日
-                        txtHokensyaNo.Text = aryJyukyusya(5)                 ' 保険者番号
-                        txtHihoKigou.Text = aryJyukyusya(6)                     ' 記号
-                        txtHihoNo.Text = aryJyukyusya(7)                        ' 番号
+                        txtHokensyaNo.Text = aryJyukyusya(idxHokensyaNo)                 ' 保険者番号
+                        txtHihoKigou.Text = aryJyukyusya(idxHihoKigou)                     ' 記号
+                        txtHihoNo.Text = aryJyukyusya(idxHihoNo)                        ' 番号
 
 
                         flgHit = True                                      ' 比較flag 一致
@@ -566,26 +566,26 @@ Partial Public Class frmSinseisyoEntry
                     aryJyukyusya = Reader.ReadFields()
 
                     '１行目にあるフィールド値を確認する
-                    If txtJyukyusyaNo.Text = aryJyukyusya(0) Then     ' 受給資格者番号と一致したか
+                    If txtJyukyusyaNo.Text = aryJyukyusya(idxJyukyusyaNo) Then     ' 受給資格者番号と一致したか
 
-                        Call BirthPart(aryJyukyusya(4))                 ' 古い形式の生年月日を変換
+                        Call BirthPart(aryJyukyusya(idxBirth))                 ' 古い形式の生年月日を変換
 
-                        If aryJyukyusya(3) <> "" Then
-                            Call sexChangeN(aryJyukyusya(3))            ' 性別を変換
+                        If aryJyukyusya(idxSex) <> "" Then
+                            Call sexChangeN(aryJyukyusya(idxSex))            ' 性別を変換
                         Else
                             strSex = ""
                         End If
-                        txtJyukyusyaNo.Text = aryJyukyusya(0)                    ' 受給者番号
-                        txtNameKana.Text = aryJyukyusya(1)                    ' 氏名
-                        txtNameKanji.Text = aryJyukyusya(2)                    ' 氏名
+                        txtJyukyusyaNo.Text = aryJyukyusya(idxJyukyusyaNo)                    ' 受給者番号
+                        txtNameKana.Text = aryJyukyusya(idxNameKana)                    ' 氏名
+                        txtNameKanji.Text = aryJyukyusya(idxNameKanji)                    ' 氏名
                         cmbSex.Text = strSex                            ' 性別
                         txtNengo.Text = aryBirth(idxNengo)                     ' 生年月日(年号) 
                         txtYear.Text = aryBirth(idxYear)                      ' 生年月日(年)
                         cmbMonth.Text = aryBirth(idxMonth)                     ' 生年月日(月)
                         cmbDay.Text = aryBirth(idxDay)                      ' 生年月日(日)
-                        txtHokensyaNo.Text = aryJyukyusya(5)                 ' 保険者番号
-                        txtHihoKigou.Text = aryJyukyusya(6)                     ' 記号
-                        txtHihoNo.Text = aryJyukyusya(7)
+                        txtHokensyaNo.Text = aryJyukyusya(idxHokensyaNo)                 ' 保険者番号
+                        txtHihoKigou.Text = aryJyukyusya(idxHihoKigou)                     ' 記号
+                        txtHihoNo.Text = aryJyukyusya(idxHihoNo)
                         flgHit = True                                      ' 比較flag 一致
 
                         Exit Do

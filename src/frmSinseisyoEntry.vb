@@ -37,7 +37,7 @@ Partial Public Class frmSinseisyoEntry
             aryUser = sr.ReadFields()
             ' This takes the third column, so the row must have at least three fields. Later
             ' passes overwrite it, which means the last pair read supplies the code.
-            txtIryoCode.Text = aryUser(2)
+            txtIryoCode.Text = aryUser(idxUIryoCode)
 
             '完成入力ユーザー時は、編集不可にする
             txtToriatukai.Enabled = False

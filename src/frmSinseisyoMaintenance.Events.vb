@@ -25,50 +25,50 @@ Partial Public Class frmSinseisyoMaintenance
         ' example 4, 5, 3 and 7 give "4050307".
         strBirth = txtNengo.Text & txtYear.Text.PadLeft(2, "0"c) & cmbMonth.Text.PadLeft(2, "0"c) & cmbDay.Text.PadLeft(2, "0"c)
 
-        arySinseisyo(0) = txtJyukyusyaNo.Text
+        arySinseisyo(idxJyukyusyaNo) = txtJyukyusyaNo.Text
         ' Hiragana is converted to katakana first, and then to half-width, so both kinds of input
         ' are stored the same way.
-        arySinseisyo(1) = StrConv(txtNameKana.Text, VbStrConv.Katakana)
-        arySinseisyo(1) = StrConv(arySinseisyo(1), VbStrConv.Narrow)
-        arySinseisyo(2) = txtNameKanji.Text
-        arySinseisyo(3) = strSex
-        arySinseisyo(4) = strBirth
+        arySinseisyo(idxNameKana) = StrConv(txtNameKana.Text, VbStrConv.Katakana)
+        arySinseisyo(idxNameKana) = StrConv(arySinseisyo(idxNameKana), VbStrConv.Narrow)
+        arySinseisyo(idxNameKanji) = txtNameKanji.Text
+        arySinseisyo(idxSex) = strSex
+        arySinseisyo(idxBirth) = strBirth
         ' Insurer number is left-padded with zeros to 8 digits, so "1234" is stored as "00001234".
         ' Longer input is not cut.
-        arySinseisyo(5) = txtHokensyaNo.Text.PadLeft(8, "0"c)
+        arySinseisyo(idxHokensyaNo) = txtHokensyaNo.Text.PadLeft(8, "0"c)
         ' Symbol is stored in full-width characters.
-        arySinseisyo(6) = StrConv(txtHihoKigou.Text, VbStrConv.Wide)
-        arySinseisyo(7) = txtHihoNo.Text
-        arySinseisyo(8) = txtToriatukai.Text
-        arySinseisyo(9) = txtSinryogetu.Text
-        arySinseisyo(10) = txtIryoCode.Text
+        arySinseisyo(idxHihoKigou) = StrConv(txtHihoKigou.Text, VbStrConv.Wide)
+        arySinseisyo(idxHihoNo) = txtHihoNo.Text
+        arySinseisyo(idxToriatukai) = txtToriatukai.Text
+        arySinseisyo(idxSinryogetu) = txtSinryogetu.Text
+        arySinseisyo(idxIryoCode) = txtIryoCode.Text
         ' Department and benefit codes (index 16) are padded to two digits, so "1" becomes "01".
-        arySinseisyo(11) = cmbSinryoka.Text.PadLeft(2, "0"c)
-        arySinseisyo(12) = cmbNyugai.Text
-        arySinseisyo(13) = cmbHiho.Text
-        arySinseisyo(14) = cmbHonnin.Text
-        arySinseisyo(15) = cmbCyoki.Text
-        arySinseisyo(16) = cmbKyufu.Text.PadLeft(2, "0"c)
-        arySinseisyo(17) = txtNissu.Text
-        arySinseisyo(18) = txtTensu.Text
-        arySinseisyo(19) = txtIchibufutan.Text
-        arySinseisyo(20) = txtKouhi1HoubetuNo.Text
-        arySinseisyo(21) = txtKouhi1Nissu.Text
-        arySinseisyo(22) = txtKouhi1Tensu.Text
-        arySinseisyo(23) = txtKouhi1Futan.Text
-        arySinseisyo(24) = txtKouhi2HoubetuNo.Text
-        arySinseisyo(25) = txtKouhi2Nissu.Text
-        arySinseisyo(26) = txtKouhi2Tensu.Text
-        arySinseisyo(27) = txtKouhi2Futan.Text
-        arySinseisyo(28) = txtSyokuKai.Text
-        arySinseisyo(29) = txtSyokuRyoyo.Text
-        arySinseisyo(30) = txtSyokuFutan.Text
-        arySinseisyo(31) = txtKouSyoku1Kai.Text
-        arySinseisyo(32) = txtKouSyoku1Ryoyo.Text
-        arySinseisyo(33) = txtKouSyoku1Futan.Text
-        arySinseisyo(34) = txtKouSyoku2Kai.Text
-        arySinseisyo(35) = txtKouSyoku2Ryoyo.Text
-        arySinseisyo(36) = txtKouSyoku2Futan.Text
+        arySinseisyo(idxSinryoka) = cmbSinryoka.Text.PadLeft(2, "0"c)
+        arySinseisyo(idxNyugai) = cmbNyugai.Text
+        arySinseisyo(idxHiho) = cmbHiho.Text
+        arySinseisyo(idxHonnin) = cmbHonnin.Text
+        arySinseisyo(idxCyoki) = cmbCyoki.Text
+        arySinseisyo(idxKyufu) = cmbKyufu.Text.PadLeft(2, "0"c)
+        arySinseisyo(idxNissu) = txtNissu.Text
+        arySinseisyo(idxTensu) = txtTensu.Text
+        arySinseisyo(idxIchibufutan) = txtIchibufutan.Text
+        arySinseisyo(idxKouhi1HoubetuNo) = txtKouhi1HoubetuNo.Text
+        arySinseisyo(idxKouhi1Nissu) = txtKouhi1Nissu.Text
+        arySinseisyo(idxKouhi1Tensu) = txtKouhi1Tensu.Text
+        arySinseisyo(idxKouhi1Futan) = txtKouhi1Futan.Text
+        arySinseisyo(idxKouhi2HoubetuNo) = txtKouhi2HoubetuNo.Text
+        arySinseisyo(idxKouhi2Nissu) = txtKouhi2Nissu.Text
+        arySinseisyo(idxKouhi2Tensu) = txtKouhi2Tensu.Text
+        arySinseisyo(idxKouhi2Futan) = txtKouhi2Futan.Text
+        arySinseisyo(idxSyokuKai) = txtSyokuKai.Text
+        arySinseisyo(idxSyokuRyoyo) = txtSyokuRyoyo.Text
+        arySinseisyo(idxSyokuFutan) = txtSyokuFutan.Text
+        arySinseisyo(idxKouSyoku1Kai) = txtKouSyoku1Kai.Text
+        arySinseisyo(idxKouSyoku1Ryoyo) = txtKouSyoku1Ryoyo.Text
+        arySinseisyo(idxKouSyoku1Futan) = txtKouSyoku1Futan.Text
+        arySinseisyo(idxKouSyoku2Kai) = txtKouSyoku2Kai.Text
+        arySinseisyo(idxKouSyoku2Ryoyo) = txtKouSyoku2Ryoyo.Text
+        arySinseisyo(idxKouSyoku2Futan) = txtKouSyoku2Futan.Text
 
         ' If a check function returns False, the handler ends without showing any list. Each check
         ' fills its own error list.

@@ -137,13 +137,13 @@ Public Class frmSinseisyoSearch
                     ' Prefix match. Input "123" takes the first three characters of the recipient
                     ' number, so "1234567" matches. Left returns the whole field when it is
                     ' shorter, so an input longer than the number only matches if equal.
-                    seikei = Microsoft.VisualBasic.Left(aryTarget(0), jyusyaLen)
+                    seikei = Microsoft.VisualBasic.Left(aryTarget(idxJyukyusyaNo), jyusyaLen)
                 End If
                 If nameKanaLen = 0 Then
                     kanaSeikei = "Nothing"
                 Else
                     ' Same prefix rule for the kana name, against file column 1.
-                    kanaSeikei = Microsoft.VisualBasic.Left(aryTarget(1), nameKanaLen)
+                    kanaSeikei = Microsoft.VisualBasic.Left(aryTarget(idxNameKana), nameKanaLen)
                 End If
 
                 ' Counted for every line, not only hits, so the number handed to setGrid stays the
@@ -262,7 +262,7 @@ Public Class frmSinseisyoSearch
                     oFolderName = oFolderName + "\"
                 End If
                 '同名ファイルの存在を確かめる
-                If File.Exists(oFolderName & "SinseisyoOUT.csv") = True Then
+                If File.Exists(oFolderName & strSinseisyoOUT) = True Then
                     If MessageBox.Show("既にファイルが存在します。上書きしますか？", "上書き確認", MessageBoxButtons.YesNo, MessageBoxIcon.Information) = Windows.Forms.DialogResult.No Then
 
                         Exit Sub
@@ -271,7 +271,7 @@ Public Class frmSinseisyoSearch
                 End If
 
                 '全データファイル書込み
-                outFile = New StreamWriter(oFolderName & "SinseisyoOUT.csv", False, System.Text.Encoding.Default)
+                outFile = New StreamWriter(oFolderName & strSinseisyoOUT, False, System.Text.Encoding.Default)
 
                 ' The header is always written, so an export of an empty list holds only this
                 ' line. Encoding.Default is the system ANSI code page, the same one the claim file
@@ -289,7 +289,7 @@ Public Class frmSinseisyoSearch
                 outFile.Close()
                 outFile.Dispose()
 
-                MessageBox.Show("CSV出力が完了しました。" & vbCrLf & """" & oFolderName & "SinseisyoOUT.csv""を確認してください。", "CSV出力完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                MessageBox.Show("CSV出力が完了しました。" & vbCrLf & """" & oFolderName & strSinseisyoOUT & """を確認してください。", "CSV出力完了", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             End If
 
@@ -401,7 +401,7 @@ Public Class frmSinseisyoSearch
                 ' The hidden row-number cell of the selected row gives the file line to drop. Only
                 ' the first such cell is used.
                 For Each celSelect In dgvSearchResult.SelectedCells
-                    If celSelect.ColumnIndex = 6 Then
+                    If celSelect.ColumnIndex = idxRGyoNo Then
 
                         '削除キー作成
                         intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value)
@@ -649,16 +649,16 @@ Public Class frmSinseisyoSearch
         Try
             dr = dt.NewRow
 
-            dr(0) = aryData(0)
-            dr(1) = aryData(1)
-            dr(2) = aryData(2)
+            dr(idxRJyukyusyaNo) = aryData(idxJyukyusyaNo)
+            dr(idxRNameKana) = aryData(idxNameKana)
+            dr(idxRNameKanji) = aryData(idxNameKanji)
             ' File columns 9, 18 and 19 are 診療年月, 点数 and 一部負担金, as in the export header. The grid
             ' labels the last one 自己負担額.
-            dr(3) = aryData(9)
-            dr(4) = aryData(18)
-            dr(5) = aryData(19)
+            dr(idxRSinryoYM) = aryData(idxSinryogetu)
+            dr(idxRTensu) = aryData(idxTensu)
+            dr(idxRIchibufutan) = aryData(idxIchibufutan)
             '行番号
-            dr(6) = cntGyo
+            dr(idxRGyoNo) = cntGyo
             dt.Rows.Add(dr)
 
             ' The full parsed line is rejoined with commas for the CSV export, quoted where a field
@@ -692,7 +692,7 @@ Public Class frmSinseisyoSearch
 
             '選択行の行番号を取得する
             For Each celSelect In dgvSearchResult.SelectedCells
-                If celSelect.ColumnIndex = 6 Then
+                If celSelect.ColumnIndex = idxRGyoNo Then
                     ' The hidden column holds the file line number. It becomes the key for the
                     ' edit screen.
                     intSyuseiKey = CInt(dgvSearchResult(celSelect.ColumnIndex, celSelect.RowIndex).Value)

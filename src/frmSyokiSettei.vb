@@ -18,11 +18,11 @@ Public Class frmSyokiSettei
         Try
             If User_Komoku_Check() = False Then Exit Sub
             '入力されたユーザー情報を配列へセットする。
-            aryUser(0) = txtUser.Text                                               'ユーザーID
-            aryUser(1) = txtPass1.Text                                              'パスワード
-            aryUser(2) = txtIryoCode.Text                                           '医療機関コード
-            aryUser(3) = txtIryoName.Text                                           '医療機関名
-            aryUser(4) = StrConv(txtIryoAddress.Text, VbStrConv.Narrow)             '医療機関住所
+            aryUser(idxUUser) = txtUser.Text                                               'ユーザーID
+            aryUser(idxUPass) = txtPass1.Text                                              'パスワード
+            aryUser(idxUIryoCode) = txtIryoCode.Text                                           '医療機関コード
+            aryUser(idxUIryoName) = txtIryoName.Text                                           '医療機関名
+            aryUser(idxUIryoAddress) = StrConv(txtIryoAddress.Text, VbStrConv.Narrow)             '医療機関住所
 
             '--入力された情報で登録してもいいかの確認処理（上記情報で再ログオンとなるため）
             If MessageBox.Show("入力された情報で登録します。", "登録確認", _

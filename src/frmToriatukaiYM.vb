@@ -78,7 +78,7 @@ Public Class frmToriatukaiYM
                 records = cParser.ReadFields()
                 ' Only codes above 3 are offered, so the era list starts at 4 and earlier eras
                 ' cannot be chosen.
-                If records(0) > 3 Then cmbWareki.Items.Add(records(0))
+                If records(idxRCodeNo) > 3 Then cmbWareki.Items.Add(records(idxRCodeNo))
             End While
 
             cParser.Close()
@@ -168,7 +168,7 @@ Public Class frmToriatukaiYM
                 ' Only the first data row is used. Its third field, minus the first three
                 ' characters, becomes the base of the file names. Too few fields or a shorter
                 ' value throws, and the Catch reports it.
-                strIryoCodeSub = parser.ReadFields()(2).Substring(3)
+                strIryoCodeSub = parser.ReadFields()(idxUIryoCode).Substring(3)
                 parser.Close()
                 parser.Dispose()
 
